@@ -1,0 +1,112 @@
+Imports C1
+Imports System.IO
+Public Class Form1
+
+    Public fsLinkCHPT As FileStream
+    Public dtsetLinkCHPT As DataSet = New DataSet
+    Public fsLinkCTRY As FileStream
+    Public dtsetLinkCTRY As DataSet = New DataSet
+    Public vc11 As Integer = 0
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        fsLinkCHPT = New FileStream(Application.StartupPath & "\AOP5A.xml", FileMode.Open)
+
+        dtsetLinkCHPT.Clear()
+        dtsetLinkCHPT.ReadXml(fsLinkCHPT)
+        fsLinkCHPT.Close()
+        C1TrueDBGrid1.DataSource = dtsetLinkCHPT.Tables(0)
+
+        fsLinkCTRY = New FileStream(Application.StartupPath & "\AOP5B.xml", FileMode.Open)
+
+        dtsetLinkCTRY.Clear()
+        dtsetLinkCTRY.ReadXml(fsLinkCTRY)
+        fsLinkCTRY.Close()
+        C1TrueDBGrid2.DataSource = dtsetLinkCTRY.Tables(0)
+
+        For xCnt As Integer = 0 To C1TrueDBGrid1.Columns.Count - 1
+
+            C1MultiSelect1.Items.Add(C1TrueDBGrid1.Columns(xCnt).Caption)
+
+        Next
+        C1MultiSelect1.TagWrap = True
+    End Sub
+
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+
+        ' Unhide every row first, so each filter starts from the full grid and not from what the
+        ' last filter left visible.
+        For zCnt1 As Integer = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
+            C1TrueDBGrid1.Splits(0).Rows(zCnt1).Visible = True
+        Next
+
+        ' With RadioButton1 unchecked, the click only unhides rows.
+        If RadioButton1.Checked = True Then
+
+
+            Dim aC(0 To C1MultiSelect1.SelectedItems.Count - 1) As Boolean
+            If C1MultiSelect1.SelectedItems.Count > 0 Then
+
+                For Count1 As Integer = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
+                    For Count2 As Integer = 0 To C1MultiSelect1.SelectedItems.Count - 1
+                        aC(Count2) = False
+                        For Count3 As Integer = 0 To C1TrueDBGrid2.Splits(0).Rows.Count - 1
+                            ' A pick with no value never matches, so every row gets hidden.
+                            If C1MultiSelect1.SelectedItems(Count2).Value IsNot Nothing Then
+                                ' The picked item's text names the column in both grids, so it
+                                ' must exist in each. Values are compared as cell text.
+                                If C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(Count2).Value.ToString()).CellText(Count1) = C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(Count2).Value.ToString()).CellText(Count3).ToString Then
+                                    aC(Count2) = True
+                                    Exit For
+                                End If
+                            End If
+                        Next
+                    Next
+                    Dim zIncl As Boolean = False
+                    For zCnt As Integer = 0 To aC.Count - 1
+                        If aC(zCnt) = False Then
+                            zIncl = True
+                            Exit For
+                        End If
+                    Next
+
+                    ' A row stays visible only if every picked column finds its value somewhere in
+                    ' grid 2, not always on one row. For example, picks A and B with row A=1,B=2
+                    ' stay visible when grid 2 has rows A=1,B=9 and A=5,B=2.
+                    If zIncl = True Then
+                        C1TrueDBGrid1.Splits(0).Rows(Count1).Visible = False
+                    End If
+                Next
+            End If
+
+        End If
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        'Need so that old Grid1 SORT mechanism will work
+        'if I "Filter" and then Press Reset Grid1
+
+        fsLinkCHPT = New FileStream(Application.StartupPath & "\AOP5A.xml", FileMode.Open)
+
+        ' Clear drops the old rows so the reread replaces them instead of adding to them.
+        dtsetLinkCHPT.Clear()
+        dtsetLinkCHPT.ReadXml(fsLinkCHPT)
+        fsLinkCHPT.Close()
+        C1TrueDBGrid1.DataSource = dtsetLinkCHPT.Tables(0)
+
+        fsLinkCTRY = New FileStream(Application.StartupPath & "\AOP5B.xml", FileMode.Open)
+
+        dtsetLinkCTRY.Clear()
+        dtsetLinkCTRY.ReadXml(fsLinkCTRY)
+        fsLinkCTRY.Close()
+        C1TrueDBGrid2.DataSource = dtsetLinkCTRY.Tables(0)
+
+        For xCnt As Integer = 0 To C1TrueDBGrid2.Columns.Count - 1
+
+            C1MultiSelect1.Items.Add(C1TrueDBGrid2.Columns(xCnt).Caption)
+
+        Next
+        C1MultiSelect1.TagWrap = True
+    End Sub
+End Class

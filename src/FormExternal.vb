@@ -1,0 +1,673 @@
+Imports C1.Win.C1TrueDBGrid
+Imports System.Xml.Linq
+Public Class FormExternal
+    ''' <summary>
+    ''' Each stream is opened, read and closed inside one handler, so none stays open between
+    ''' events.
+    ''' </summary>
+    Public fsLinkCHPT As IO.FileStream
+    Public dtsetLinkCHPT As DataSet = New DataSet
+    Public fsLinkCTRY As IO.FileStream
+    Public dtsetLinkCTRY As DataSet = New DataSet
+    Public fsLinkAOP5 As IO.FileStream
+    Public dtsetLinkAOP5 As DataSet = New DataSet
+    Public vc11 As Integer = 0
+
+    ''' <summary>
+    ''' Loads the two lists into grids 1 and 2 and the third file into grid 6. It then offers the
+    ''' shared column names and builds the hidden result grids from the source column layouts.
+    ''' </summary>
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        fsLinkCHPT = New System.IO.FileStream(Application.StartupPath() & "..\..\..\AOP5A.xml", IO.FileMode.Open)
+        ' Clearing before ReadXml keeps rows of an earlier load from mixing with the new ones.
+        ' FileMode.Open requires the file to exist already.
+        dtsetLinkCHPT.Clear()
+        dtsetLinkCHPT.ReadXml(fsLinkCHPT)
+        fsLinkCHPT.Close()
+        C1TrueDBGrid1.DataSource = dtsetLinkCHPT.Tables(0)
+        fsLinkCTRY = New System.IO.FileStream(Application.StartupPath() & "..\..\..\AOP5B.xml", IO.FileMode.Open)
+        dtsetLinkCTRY.Clear()
+        dtsetLinkCTRY.ReadXml(fsLinkCTRY)
+        fsLinkCTRY.Close()
+        C1TrueDBGrid2.DataSource = dtsetLinkCTRY.Tables(0)
+        Dim vs As Integer
+        Dim vss As Integer
+        Dim vssw As Integer
+        ' Only names present in both grid 1 and grid 2 are offered as matching fields. Exit For
+        ' stops at the first match, so each grid 1 column adds its name at most once.
+        For vs = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
+            vss = C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
+            For vssw = 0 To vss
+                If C1TrueDBGrid1.Splits(0).DisplayColumns(vs).Name = C1TrueDBGrid2.Splits(0).DisplayColumns(vssw).Name Then
+                    C1MultiSelect1.Items.Add(C1TrueDBGrid1.Splits(0).DisplayColumns(vs).Name)
+                    Exit For
+                End If
+            Next
+        Next
+        ' The third file is read from the startup folder itself.
+        fsLinkAOP5 = New System.IO.FileStream(Application.StartupPath() & "\AOP5C.xml", IO.FileMode.Open)
+        dtsetLinkAOP5.Clear()
+        dtsetLinkAOP5.ReadXml(fsLinkAOP5)
+        fsLinkAOP5.Close()
+        Dim dt As DataTable = dtsetLinkAOP5.Tables(0)
+
+        C1TrueDBGrid6.DataSource = dt
+        C1MultiSelect1.TagWrap = True
+        Dim vs1 As Integer
+        Dim vs1s As Integer
+
+        For vs1 = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
+
+
+            ' Each result column takes its name from grid 1 in display order, but all columns
+            ' share the data type of grid 1's first display column. Rows are later filled by
+            ' position, so this order must match grid 1's display columns.
+            C1TrueDBGrid3.Columns.Add(New C1DataColumn(C1TrueDBGrid1.Splits(0).DisplayColumns(vs1).Name, C1TrueDBGrid1.Splits(0).DisplayColumns(0).DataColumn.DataType))
+        Next
+        C1TrueDBGrid3.SetDataBinding()
+        For vs1s = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
+            ' Grids 4 and 5 get grid 2's layout. Grid 5's source is replaced when Search runs.
+            C1TrueDBGrid5.Columns.Add(New C1DataColumn(C1TrueDBGrid2.Splits(0).DisplayColumns(vs1s).Name, C1TrueDBGrid2.Splits(0).DisplayColumns(0).DataColumn.DataType))
+            C1TrueDBGrid4.Columns.Add(New C1DataColumn(C1TrueDBGrid2.Splits(0).DisplayColumns(vs1s).Name, C1TrueDBGrid2.Splits(0).DisplayColumns(0).DataColumn.DataType))
+        Next
+        C1TrueDBGrid4.SetDataBinding()
+        C1TrueDBGrid5.SetDataBinding()
+        ' This format makes grid 1 raise FormatText for column 5, so grid 1 needs at least six
+        ' columns.
+        C1TrueDBGrid1.Columns(5).NumberFormat = "FormatText Event"
+    End Sub
+    ''' <summary>
+    ''' In the first mode grid 1 is matched against grid 6, and in the second against grid 2.
+    ''' Matching grid 1 rows collect in grid 3, matching rows of the other list collect in grid 4,
+    ''' and both merge into grid 5. Nothing runs unless RadioButton5 is checked.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If RadioButton3.Checked = True And RadioButton5.Checked = True Then
+            Dim vs As Integer
+            Dim vs1 As Integer
+            For vs = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
+            Next
+            C1TrueDBGrid3.Rows.Clear()
+            ' With no selected field the array is empty (upper bound -1). The guard below then
+            ' skips matching and leaves grids 3 and 4 empty.
+            Dim acomp(C1MultiSelect1.SelectedItems.Count - 1) As Boolean
+            C1TrueDBGrid4.Rows.Clear()
+            Dim ocomp(C1MultiSelect1.SelectedItems.Count - 1) As Boolean
+            If C1MultiSelect1.SelectedItems.Count > 0 Then
+                For vs = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
+                    For vs1 = 0 To C1MultiSelect1.SelectedItems.Count - 1
+                        acomp(vs1) = False
+                        ' Rows are paired by position. Row vs of grid 1 is compared only with row
+                        ' vs of grid 6; the other list is never searched. Both sides are compared
+                        ' as cell text, so the displayed formatting of a value decides whether it
+                        ' matches.
+                        If C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs) = C1TrueDBGrid6.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs).ToString Then
+                            acomp(vs1) = True
+                        End If
+                    Next
+                    ' All-fields rule: a row is kept only when every selected field matched.
+                    If RadioButton2.Checked = True Then
+                        Dim bt As Boolean = False
+                        For vsb = 0 To acomp.Count - 1
+                            If acomp(vsb) = False Then
+                                'This means data in all selected field not match so break
+                                bt = True
+                                Exit For
+                            End If
+                        Next
+                        If bt = False Then
+                            Dim dr As DataRow
+                            ' The new row copies every display column of the source row by
+                            ' position.
+                            dr = C1TrueDBGrid3.NewRow
+                            Dim vv As Integer
+                            For vv = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
+                                dr(vv) = C1TrueDBGrid1.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                            Next
+                            C1TrueDBGrid3.Rows.Add(dr)
+                        End If
+                    End If
+                    ' Any-field rule: bt stays True while nothing matched. The first matching
+                    ' field clears it and the row is kept.
+                    If RadioButton1.Checked = True Then
+                        Dim bt As Boolean = True
+                        For vsb = 0 To acomp.Count - 1
+                            If acomp(vsb) = True Then
+                                'This means data in all selected field at least one filed not match so not break not include
+                                bt = False
+                                Exit For
+                            End If
+                        Next
+                        If bt = False Then
+                            Dim dr As DataRow
+                            dr = C1TrueDBGrid3.NewRow
+                            Dim vv As Integer
+                            For vv = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
+                                dr(vv) = C1TrueDBGrid1.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                            Next
+                            C1TrueDBGrid3.Rows.Add(dr)
+                        End If
+                    End If
+                Next
+            End If
+            For vs = 0 To C1TrueDBGrid6.Splits(0).Rows.Count - 1
+            Next
+            C1TrueDBGrid4.Rows.Clear()
+            If C1MultiSelect1.SelectedItems.Count > 0 Then
+                For vs = 0 To C1TrueDBGrid6.Splits(0).Rows.Count - 1
+                    For vs1 = 0 To C1MultiSelect1.SelectedItems.Count - 1
+                        acomp(vs1) = False
+                        ' Same pairing the other way round: row vs of grid 6 is checked against
+                        ' row vs of grid 1, and matches fill grid 4.
+                        If C1TrueDBGrid6.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs) = C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs).ToString Then
+                            acomp(vs1) = True
+                        End If
+                    Next
+                    If RadioButton2.Checked = True Then
+                        Dim bt As Boolean = False
+                        For vsb = 0 To acomp.Count - 1
+                            If acomp(vsb) = False Then
+                                'This means data in all selected field not match so break
+                                bt = True
+                                Exit For
+                            End If
+                        Next
+                        If bt = False Then
+                            Dim dr As DataRow
+                            dr = C1TrueDBGrid4.NewRow
+                            Dim vv As Integer
+                            For vv = 0 To C1TrueDBGrid6.Splits(0).DisplayColumns.Count - 1
+                                dr(vv) = C1TrueDBGrid6.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                            Next
+                            C1TrueDBGrid4.Rows.Add(dr)
+                        End If
+                    End If
+                    If RadioButton1.Checked = True Then
+                        Dim bt As Boolean = True
+                        For vsb = 0 To acomp.Count - 1
+                            If acomp(vsb) = True Then
+                                'This means data in all selected field at least one filed not match so not break not include
+                                bt = False
+                                Exit For
+                            End If
+                        Next
+                        If bt = False Then
+                            Dim dr As DataRow
+                            dr = C1TrueDBGrid4.NewRow
+                            Dim vv As Integer
+                            For vv = 0 To C1TrueDBGrid6.Splits(0).DisplayColumns.Count - 1
+                                dr(vv) = C1TrueDBGrid6.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                            Next
+                            C1TrueDBGrid4.Rows.Add(dr)
+                        End If
+                    End If
+                Next
+            End If
+            ' The combined table takes its column names from grid 6. Every column gets the data
+            ' type of grid 6's first display column.
+            Dim datablecombine As DataTable
+            datablecombine = New DataTable
+
+            Dim vs3 As DataColumn
+            For vvv = 0 To C1TrueDBGrid6.Splits(0).DisplayColumns.Count - 1
+                vs3 = New DataColumn
+                vs3.ColumnName = C1TrueDBGrid6.Splits(0).DisplayColumns(vvv).Name
+                vs3.Caption = vs3.ColumnName
+
+                vs3.DataType = C1TrueDBGrid6.Splits(0).DisplayColumns(0).DataColumn.DataType
+                datablecombine.Columns.Add(vs3)
+            Next
+            Dim drnew As DataRow
+            ' Every grid 3 row goes into the combined table first, copied by column position. Grid
+            ' 3 must not have more display columns than the combined table has columns, or the
+            ' indexed assignment fails.
+            For vss = 0 To C1TrueDBGrid3.Splits(0).Rows.Count - 1
+                drnew = datablecombine.NewRow
+                For vssw = 0 To C1TrueDBGrid3.Splits(0).DisplayColumns.Count - 1
+                    drnew(vssw) = C1TrueDBGrid3.Splits(0).DisplayColumns(vssw).DataColumn.CellText(vss)
+                Next
+                datablecombine.Rows.Add(drnew)
+            Next
+            For vss1 = 0 To C1TrueDBGrid4.Splits(0).Rows.Count - 1
+                Dim c1twoth As C1.Win.C1TrueDBGrid.C1TrueDBGrid = New C1.Win.C1TrueDBGrid.C1TrueDBGrid
+
+                Dim drnewa As DataRow
+                drnewa = datablecombine.NewRow
+                Dim notfound As Boolean = False
+
+                For vssa = 0 To C1TrueDBGrid4.Splits(0).DisplayColumns.Count - 1
+                    drnewa(vssa) = C1TrueDBGrid4.Splits(0).DisplayColumns(vssa).DataColumn.CellText(vss1)
+                Next
+                ' A grid 4 row is appended at most once, because after the add notfound resets and
+                ' Exit For leaves this loop. If grid 3 has no rows this loop never runs, so no
+                ' grid 4 row reaches the combined table.
+                For vssaa = 0 To C1TrueDBGrid3.Splits(0).Rows.Count - 1
+                    For vssah = 0 To C1TrueDBGrid3.Splits(0).DisplayColumns.Count - 1
+                        If (drnewa(vssah) <> C1TrueDBGrid3.Splits(0).DisplayColumns(vssah).DataColumn.CellText(vss1)) Then
+                            notfound = True ' => does not exist return
+                            Exit For
+                        End If
+                    Next
+                    If (notfound = True) Then 'row notfound in dt1
+                        datablecombine.Rows.Add(drnewa)
+                        notfound = False
+                        Exit For
+                    End If
+                Next
+            Next
+            C1TrueDBGrid5.DataSource = datablecombine
+
+        ElseIf RadioButton4.Checked = True And RadioButton5.Checked = True Then
+            ' Same steps as the first mode with grid 2 in place of grid 6, so the combined table
+            ' takes grid 2's columns.
+            Dim vs As Integer
+            Dim vs1 As Integer
+
+            For vs = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
+            Next
+            C1TrueDBGrid3.Rows.Clear()
+            Dim acomp(C1MultiSelect1.SelectedItems.Count - 1) As Boolean
+            C1TrueDBGrid4.Rows.Clear()
+            Dim ocomp(C1MultiSelect1.SelectedItems.Count - 1) As Boolean
+            If C1MultiSelect1.SelectedItems.Count > 0 Then
+                For vs = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
+                    For vs1 = 0 To C1MultiSelect1.SelectedItems.Count - 1
+                        acomp(vs1) = False
+                        If C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs) = C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs).ToString Then
+                            acomp(vs1) = True
+                        End If
+                    Next
+                    If RadioButton2.Checked = True Then
+                        Dim bt As Boolean = False
+                        For vsb = 0 To acomp.Count - 1
+                            If acomp(vsb) = False Then
+                                'This means data in all selected field not match so break
+                                bt = True
+                                Exit For
+                            End If
+                        Next
+                        If bt = False Then
+                            Dim dr As DataRow
+                            dr = C1TrueDBGrid3.NewRow
+                            Dim vv As Integer
+                            For vv = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
+                                dr(vv) = C1TrueDBGrid1.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                            Next
+                            C1TrueDBGrid3.Rows.Add(dr)
+                        End If
+                        If bt = False Then
+                            Dim dr As DataRow
+                            dr = C1TrueDBGrid4.NewRow
+                            Dim vv As Integer
+                            For vv = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
+                                dr(vv) = C1TrueDBGrid1.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                            Next
+                            C1TrueDBGrid4.Rows.Add(dr)
+                        End If
+                    End If
+                    If RadioButton1.Checked = True Then
+                        Dim bt As Boolean = True
+                        For vsb = 0 To acomp.Count - 1
+                            If acomp(vsb) = True Then
+                                'This means data in all selected field at least one filed not match so not break not include
+                                bt = False
+                                Exit For
+                            End If
+                        Next
+                        If bt = False Then
+                            Dim dr As DataRow
+                            dr = C1TrueDBGrid3.NewRow
+                            Dim vv As Integer
+                            For vv = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
+                                dr(vv) = C1TrueDBGrid1.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                            Next
+                            C1TrueDBGrid3.Rows.Add(dr)
+                        End If
+                    End If
+                Next
+            End If
+            For vs = 0 To C1TrueDBGrid2.Splits(0).Rows.Count - 1
+            Next
+            C1TrueDBGrid4.Rows.Clear()
+            If C1MultiSelect1.SelectedItems.Count > 0 Then
+                For vs = 0 To C1TrueDBGrid2.Splits(0).Rows.Count - 1
+                    For vs1 = 0 To C1MultiSelect1.SelectedItems.Count - 1
+                        acomp(vs1) = False
+                        If C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs) = C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs).ToString Then
+                            acomp(vs1) = True
+                        End If
+                    Next
+                    If RadioButton2.Checked = True Then
+                        Dim bt As Boolean = False
+                        For vsb = 0 To acomp.Count - 1
+                            If acomp(vsb) = False Then
+                                'This means data in all selected field not match so break
+                                bt = True
+                                Exit For
+                            End If
+                        Next
+                        If bt = False Then
+                            Dim dr As DataRow
+                            dr = C1TrueDBGrid4.NewRow
+                            Dim vv As Integer
+                            For vv = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
+                                dr(vv) = C1TrueDBGrid2.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                            Next
+                            C1TrueDBGrid4.Rows.Add(dr)
+                        End If
+                    End If
+                    If RadioButton1.Checked = True Then
+                        Dim bt As Boolean = True
+                        For vsb = 0 To acomp.Count - 1
+                            If acomp(vsb) = True Then
+                                'This means data in all selected field at least one filed not match so not break not include
+                                bt = False
+                                Exit For
+                            End If
+                        Next
+                        If bt = False Then
+                            Dim dr As DataRow
+                            dr = C1TrueDBGrid4.NewRow
+                            Dim vv As Integer
+                            For vv = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
+                                dr(vv) = C1TrueDBGrid2.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                            Next
+                            C1TrueDBGrid4.Rows.Add(dr)
+                        End If
+                    End If
+                Next
+            End If
+            Dim datablecombine As DataTable
+            datablecombine = New DataTable
+
+            Dim vs3 As DataColumn
+            For vvv = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
+                vs3 = New DataColumn
+                vs3.ColumnName = C1TrueDBGrid2.Splits(0).DisplayColumns(vvv).Name
+                vs3.Caption = vs3.ColumnName
+
+                vs3.DataType = C1TrueDBGrid2.Splits(0).DisplayColumns(0).DataColumn.DataType
+                datablecombine.Columns.Add(vs3)
+            Next
+            Dim drnew As DataRow
+            For vss = 0 To C1TrueDBGrid3.Splits(0).Rows.Count - 1
+                drnew = datablecombine.NewRow
+                For vssw = 0 To C1TrueDBGrid3.Splits(0).DisplayColumns.Count - 1
+                    drnew(vssw) = C1TrueDBGrid3.Splits(0).DisplayColumns(vssw).DataColumn.CellText(vss)
+                Next
+                datablecombine.Rows.Add(drnew)
+            Next
+            For vss1 = 0 To C1TrueDBGrid4.Splits(0).Rows.Count - 1
+                Dim c1twoth As C1.Win.C1TrueDBGrid.C1TrueDBGrid = New C1.Win.C1TrueDBGrid.C1TrueDBGrid
+
+                Dim drnewa As DataRow
+                drnewa = datablecombine.NewRow
+                Dim notfound As Boolean = False
+
+                For vssa = 0 To C1TrueDBGrid4.Splits(0).DisplayColumns.Count - 1
+                    drnewa(vssa) = C1TrueDBGrid4.Splits(0).DisplayColumns(vssa).DataColumn.CellText(vss1)
+                Next
+                For vssaa = 0 To C1TrueDBGrid3.Splits(0).Rows.Count - 1
+                    For vssah = 0 To C1TrueDBGrid3.Splits(0).DisplayColumns.Count - 1
+                        If (drnewa(vssah) <> C1TrueDBGrid3.Splits(0).DisplayColumns(vssah).DataColumn.CellText(vss1)) Then
+                            notfound = True ' => does not exist return
+                            Exit For
+                        End If
+                    Next
+                    If (notfound = True) Then 'row notfound in dt1
+                        datablecombine.Rows.Add(drnewa)
+                        notfound = False
+                        Exit For
+                    End If
+                Next
+            Next
+            C1TrueDBGrid5.DataSource = datablecombine
+            Dim dv As DataView = datablecombine.AsDataView()
+            ' NSN, SCOUNTRY and COUNTRY must exist as column names of grid 2, since the combined
+            ' table copies grid 2's names. DataView throws when a sort names a missing column.
+            dv.Sort = " NSN ASC,SCOUNTRY ASC,COUNTRY ASC"
+            ' Rebinding to the view replaces the table binding set just above, so grid 5 shows the
+            ' sorted rows.
+            C1TrueDBGrid5.DataSource = dv
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Reads both lists from the startup folder and offers every grid 1 caption, not only the
+    ''' shared ones. Items are appended without clearing earlier ones.
+    ''' </summary>
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        fsLinkCHPT = New System.IO.FileStream(Application.StartupPath() & "\AOP5A.xml", IO.FileMode.Open)
+        dtsetLinkCHPT.Clear()
+        dtsetLinkCHPT.ReadXml(fsLinkCHPT)
+        fsLinkCHPT.Close()
+        C1TrueDBGrid1.DataSource = dtsetLinkCHPT.Tables(0)
+        fsLinkCTRY = New System.IO.FileStream(Application.StartupPath() & "\AOP5B.xml", IO.FileMode.Open)
+        dtsetLinkCTRY.Clear()
+        dtsetLinkCTRY.ReadXml(fsLinkCTRY)
+        fsLinkCTRY.Close()
+        C1TrueDBGrid2.DataSource = dtsetLinkCTRY.Tables(0)
+        Dim vs As Integer
+        For vs = 0 To C1TrueDBGrid1.Columns.Count - 1
+            C1MultiSelect1.Items.Add(C1TrueDBGrid1.Columns(vs).Caption)
+        Next
+        C1MultiSelect1.TagWrap = True
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim vs As Integer
+        For vs = 0 To C1TrueDBGrid2.Splits(0).Rows.Count - 1
+        Next
+        C1TrueDBGrid4.Rows.Clear()
+        Dim acomp(C1MultiSelect1.SelectedItems.Count - 1) As Boolean
+        If C1MultiSelect1.SelectedItems.Count > 0 Then
+            For vs = 0 To C1TrueDBGrid2.Splits(0).Rows.Count - 1
+                For vs1 = 0 To C1MultiSelect1.SelectedItems.Count - 1
+                    acomp(vs1) = False
+                    If C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs) = C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs).ToString Then
+                        acomp(vs1) = True
+                    End If
+                Next
+                If RadioButton2.Checked = True Then
+                    Dim bt As Boolean = False
+                    For vsb = 0 To acomp.Count - 1
+                        If acomp(vsb) = False Then
+                            'This means data in all selected field not match so break
+                            bt = True
+                            Exit For
+                        End If
+                    Next
+                    If bt = False Then
+                        Dim dr As DataRow
+                        dr = C1TrueDBGrid4.NewRow
+                        Dim vv As Integer
+                        For vv = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
+                            dr(vv) = C1TrueDBGrid2.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                        Next
+                        C1TrueDBGrid4.Rows.Add(dr)
+                    End If
+                End If
+                If RadioButton1.Checked = True Then
+                    Dim bt As Boolean = True
+                    For vsb = 0 To acomp.Count - 1
+                        If acomp(vsb) = True Then
+                            'This means data in all selected field at least one filed not match so not break not include
+                            bt = False
+                            Exit For
+                        End If
+                    Next
+                    If bt = False Then
+                        Dim dr As DataRow
+                        dr = C1TrueDBGrid4.NewRow
+                        Dim vv As Integer
+                        For vv = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
+                            dr(vv) = C1TrueDBGrid2.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                        Next
+                        C1TrueDBGrid4.Rows.Add(dr)
+                    End If
+                End If
+            Next
+        End If
+    End Sub
+
+    Private Sub C1TrueDBGrid3_FormatText(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FormatTextEventArgs) Handles C1TrueDBGrid3.FormatText
+
+    End Sub
+
+    Private Sub C1TrueDBGrid4_FormatText(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FormatTextEventArgs) Handles C1TrueDBGrid4.FormatText
+
+    End Sub
+
+    Private Sub C1TrueDBGrid1_FormatText(ByVal sender As System.Object, ByVal e As C1.Win.C1TrueDBGrid.FormatTextEventArgs) Handles C1TrueDBGrid1.FormatText
+
+    End Sub
+
+    Private Sub C1TrueDBGrid2_FormatText(ByVal sender As System.Object, ByVal e As C1.Win.C1TrueDBGrid.FormatTextEventArgs) Handles C1TrueDBGrid2.FormatText
+
+    End Sub
+    Public yx As String
+    Public iii As Integer
+    ''' <summary>
+    ''' Filters the first list by the values of the chosen column in grid 1's selected rows, and
+    ''' shows the result in grid 5.
+    ''' </summary>
+    Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        yx = ""
+
+        Dim i As Integer
+
+        For Each row In C1TrueDBGrid1.SelectedRows
+            If i > 0 Then
+                ' Column iii of grid 1 supplies the values. Each value is wrapped in single quotes
+                ' and joined with commas, so A and B give 'A','B'. i starts at 0, so the first
+                ' value gets no leading comma.
+                yx += ",'" + (C1TrueDBGrid1.Columns(iii).CellText(row)) + "'"
+            Else
+                yx = "'" + (C1TrueDBGrid1.Columns(iii).CellText(row)) + "'"
+            End If
+
+            i += 1
+        Next
+        MsgBox(yx)
+        ' AOP5A is reread from the startup folder into the same DataSet after Clear, so the filter
+        ' works on freshly loaded rows.
+        fsLinkCHPT = New System.IO.FileStream(Application.StartupPath() & "\AOP5A.xml", IO.FileMode.Open)
+        dtsetLinkCHPT.Clear()
+        dtsetLinkCHPT.ReadXml(fsLinkCHPT)
+        fsLinkCHPT.Close()
+        Dim datatablt As DataTable
+        datatablt = dtsetLinkCHPT.Tables(0)
+
+
+
+        Dim strText As String
+        strText = yx
+        ' With no selected rows yx is empty and Split returns one empty item. Each clause then
+        ' becomes "col=", and setting RowFilter throws when the table has more than one column.
+        Dim strArry() As String = strText.Split(",")
+        Dim condress As String = ""
+        Dim condessar As String = ""
+        Dim st As String
+        ' Starts at 1, so column 0 never takes part in the filter. With columns X and Y and values
+        ' 'A','B', the result is (X='A' OR X='B') OR (Y='A' OR Y='B'), apart from spaces. A row
+        ' passes when any column from 1 on holds any selected value.
+        For ic = 1 To datatablt.Columns.Count - 1
+            Dim clname As String = datatablt.Columns(ic).ColumnName
+            condessar = ""
+            For Each st In strArry
+                condessar = condessar + " OR " + (clname + "=" + st) & ""
+            Next
+            condessar = " ( " + Mid(condessar, 4) + ")"
+            condress = (condress & " OR " & condessar)
+        Next
+        ' Mid from position 4 drops the leading " OR" (three characters) left by the first append.
+        ' With a one-column table the loop never runs, the filter stays empty and the view shows
+        ' every row.
+        condress = Mid(condress, 4)
+        Dim dv As New DataView(datatablt)
+        dv.RowFilter = condress
+
+        C1TrueDBGrid5.DataSource = dv
+
+    End Sub
+
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
+        ' Positions 0 to 9 become the grid 1 column index used by Button2_Click_1. Any other
+        ' position, including -1 for no selection, leaves iii unchanged.
+        If ComboBox2.SelectedIndex = 0 Then
+            iii = 0
+        ElseIf ComboBox2.SelectedIndex = 1 Then
+            iii = 1
+        ElseIf ComboBox2.SelectedIndex = 2 Then
+            iii = 2
+        ElseIf ComboBox2.SelectedIndex = 3 Then
+            iii = 3
+        ElseIf ComboBox2.SelectedIndex = 4 Then
+            iii = 4
+        ElseIf ComboBox2.SelectedIndex = 5 Then
+            iii = 5
+        ElseIf ComboBox2.SelectedIndex = 6 Then
+            iii = 6
+        ElseIf ComboBox2.SelectedIndex = 7 Then
+            iii = 7
+        ElseIf ComboBox2.SelectedIndex = 8 Then
+            iii = 8
+        ElseIf ComboBox2.SelectedIndex = 9 Then
+            iii = 9
+        End If
+    End Sub
+
+    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        ' Main.xml is opened relative to the current working directory. It must have a Fields
+        ' element under its root.
+        Dim xmd As XDocument = XDocument.Load("Main.xml")
+
+        ' Descendants returns every element below Fields at any depth. Only local names are kept,
+        ' so namespaces play no part.
+        Dim cols = (From col In xmd.Root.Element("Fields").Descendants Select col.Name.LocalName).ToList()
+
+
+        ' Captions are matched case-sensitively against the field names. Only matching grid 1
+        ' columns are offered, in grid 1's order.
+        Dim similarColumns = From col As C1DataColumn In C1TrueDBGrid1.Columns
+                             Where cols.Contains(col.Caption)
+
+        Me.ComboBox2.DataSource = (similarColumns.Select(Function(col) col.Caption)).ToList()
+
+        ComboBox2.Enabled = True
+
+    End Sub
+
+    Private Sub C1TrueDBGrid1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C1TrueDBGrid1.Click
+
+    End Sub
+
+    Private Sub GroupBox3_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox3.Enter
+
+    End Sub
+
+    Private Sub RadioButton3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton3.CheckedChanged
+
+    End Sub
+
+    Private Sub RadioButton5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton5.CheckedChanged
+
+    End Sub
+
+    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
+
+    End Sub
+
+    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
+
+    End Sub
+
+    Private Sub RadioButton4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton4.CheckedChanged
+
+    End Sub
+
+    Private Sub C1TrueDBGrid6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C1TrueDBGrid6.Click
+
+    End Sub
+End Class
