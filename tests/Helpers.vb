@@ -1,0 +1,19 @@
+Imports C1.Win.C1TrueDBGrid
+Imports C1.Win.Input
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Module Helpers
+    ''' <summary>Ticks the named items in the picker's list, as a user's clicks do.</summary>
+    Sub Tick(ByVal picker As C1MultiSelect, ByVal ParamArray names() As String)
+        Dim list = picker.Controls.OfType(Of CheckedListBox)().Single()
+        For Each name In names
+            list.SetItemChecked(list.Items.IndexOf(name), True)
+        Next
+    End Sub
+
+    ''' <summary>The text of one column on each row that the grid holds.</summary>
+    Function Texts(ByVal grid As C1TrueDBGrid, ByVal caption As String) As String()
+        Return Enumerable.Range(0, grid.Splits(0).Rows.Count).Select(Function(row) grid.Columns(caption).CellText(row)).ToArray()
+    End Function
+End Module
