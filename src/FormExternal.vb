@@ -564,15 +564,15 @@ Public Class FormExternal
         Dim strText As String
         strText = yx
         ' With no selected rows yx is empty and Split returns one empty item. Each clause then
-        ' becomes "col=", and setting RowFilter throws when the table has more than one column.
+        ' becomes "col=", and setting RowFilter throws.
         Dim strArry() As String = strText.Split(",")
         Dim condress As String = ""
         Dim condessar As String = ""
         Dim st As String
-        ' Starts at 1, so column 0 never takes part in the filter. With columns X and Y and values
-        ' 'A','B', the result is (X='A' OR X='B') OR (Y='A' OR Y='B'), apart from spaces. A row
-        ' passes when any column from 1 on holds any selected value.
-        For ic = 1 To datatablt.Columns.Count - 1
+        ' Every column takes part in the filter. With columns X and Y and values 'A','B', the
+        ' result is (X='A' OR X='B') OR (Y='A' OR Y='B'), apart from spaces. A row passes when any
+        ' column holds any selected value.
+        For ic = 0 To datatablt.Columns.Count - 1
             Dim clname As String = datatablt.Columns(ic).ColumnName
             condessar = ""
             For Each st In strArry
@@ -582,8 +582,6 @@ Public Class FormExternal
             condress = (condress & " OR " & condessar)
         Next
         ' Mid from position 4 drops the leading " OR" (three characters) left by the first append.
-        ' With a one-column table the loop never runs, the filter stays empty and the view shows
-        ' every row.
         condress = Mid(condress, 4)
         Dim dv As New DataView(datatablt)
         dv.RowFilter = condress
