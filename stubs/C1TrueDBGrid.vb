@@ -68,7 +68,6 @@ Namespace C1.Win.C1TrueDBGrid
 
         Private Sub Bind(ByVal view As DataView)
             Source = view
-            Table.DataSource = Nothing
             Table.DataSource = view
             ' No row is selected until the user selects one.
             Table.ClearSelection()

@@ -16,4 +16,9 @@ Module Helpers
     Function Texts(ByVal grid As C1TrueDBGrid, ByVal caption As String) As String()
         Return Enumerable.Range(0, grid.Splits(0).Rows.Count).Select(Function(row) grid.Columns(caption).CellText(row)).ToArray()
     End Function
+
+    ''' <summary>Whether each row of the grid is shown.</summary>
+    Function Shown(ByVal grid As C1TrueDBGrid) As Boolean()
+        Return Enumerable.Range(0, grid.Splits(0).Rows.Count).Select(Function(row) grid.Splits(0).Rows(row).Visible).ToArray()
+    End Function
 End Module
