@@ -1,17 +1,7 @@
 Imports GRIDTESTING022520
 
 Public Class Form1Tests
-    Implements IDisposable
-
-    Private ReadOnly Form As New Form1
-
-    Public Sub New()
-        Form.Show()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Form.Dispose()
-    End Sub
+    Inherits ShownForm(Of Form1)
 
     <Fact>
     Public Sub Filter_hides_rows_whose_ticked_values_grid2_lacks()

@@ -1,17 +1,7 @@
 Imports GRIDTESTING022520
 
 Public Class FormExternalTests
-    Implements IDisposable
-
-    Private ReadOnly Form As New FormExternal
-
-    Public Sub New()
-        Form.Show()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Form.Dispose()
-    End Sub
+    Inherits ShownForm(Of FormExternal)
 
     <Fact>
     Public Sub Opens_with_the_three_lists_and_the_shared_fields()

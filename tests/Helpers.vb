@@ -3,6 +3,21 @@ Imports C1.Win.Input
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
+''' <summary>Each test gets its form new and shown, as the program shows it.</summary>
+Public MustInherit Class ShownForm(Of T As {Form, New})
+    Implements IDisposable
+
+    Protected ReadOnly Form As New T
+
+    Public Sub New()
+        Form.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Form.Dispose()
+    End Sub
+End Class
+
 Module Helpers
     ''' <summary>Ticks the named items in the picker's list, as a user's clicks do.</summary>
     Sub Tick(ByVal picker As C1MultiSelect, ByVal ParamArray names() As String)
