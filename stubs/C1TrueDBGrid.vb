@@ -96,6 +96,8 @@ Namespace C1.Win.C1TrueDBGrid
             Return e.Value
         End Function
 
+        ' DataGridView refuses to hide the current row (seen under Mono too), so the row handed out
+        ' is never the current one.
         Friend Function ShownRow(ByVal index As Integer) As DataGridViewRow
             If Table.CurrentCell IsNot Nothing AndAlso Table.CurrentCell.RowIndex = index Then Table.CurrentCell = Nothing
             Return Table.Rows(index)
