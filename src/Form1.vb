@@ -52,7 +52,7 @@ Public Class Form1
                     For Count2 As Integer = 0 To C1MultiSelect1.SelectedItems.Count - 1
                         aC(Count2) = False
                         For Count3 As Integer = 0 To C1TrueDBGrid2.Splits(0).Rows.Count - 1
-                            ' A pick with no value never matches, so every row gets hidden.
+                            ' A pick with no value never matches.
                             If C1MultiSelect1.SelectedItems(Count2).Value IsNot Nothing Then
                                 ' The picked item's text names the column in both grids, so it
                                 ' must exist in each. Values are compared as cell text.
@@ -63,17 +63,15 @@ Public Class Form1
                             End If
                         Next
                     Next
-                    Dim zIncl As Boolean = False
+                    Dim zIncl As Boolean = True
                     For zCnt As Integer = 0 To aC.Count - 1
-                        If aC(zCnt) = False Then
-                            zIncl = True
+                        If aC(zCnt) = True Then
+                            zIncl = False
                             Exit For
                         End If
                     Next
 
-                    ' A row stays visible only if every picked column finds its value somewhere in
-                    ' grid 2, not always on one row. For example, picks A and B with row A=1,B=2
-                    ' stay visible when grid 2 has rows A=1,B=9 and A=5,B=2.
+                    ' A row stays visible if any picked column finds its value somewhere in grid 2.
                     If zIncl = True Then
                         C1TrueDBGrid1.Splits(0).Rows(Count1).Visible = False
                     End If
@@ -102,9 +100,11 @@ Public Class Form1
         fsLinkCTRY.Close()
         C1TrueDBGrid2.DataSource = dtsetLinkCTRY.Tables(0)
 
-        For xCnt As Integer = 0 To C1TrueDBGrid2.Columns.Count - 1
+        ' The picker offers grid 1's captions again, as when the form opened.
+        C1MultiSelect1.Items.Clear()
+        For xCnt As Integer = 0 To C1TrueDBGrid1.Columns.Count - 1
 
-            C1MultiSelect1.Items.Add(C1TrueDBGrid2.Columns(xCnt).Caption)
+            C1MultiSelect1.Items.Add(C1TrueDBGrid1.Columns(xCnt).Caption)
 
         Next
         C1MultiSelect1.TagWrap = True
