@@ -97,13 +97,15 @@ Public Class FormExternal
                 For vs = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
                     For vs1 = 0 To C1MultiSelect1.SelectedItems.Count - 1
                         acomp(vs1) = False
-                        ' Rows are paired by position. Row vs of grid 1 is compared only with row
-                        ' vs of grid 6; the other list is never searched. Both sides are compared
-                        ' as cell text, so the displayed formatting of a value decides whether it
-                        ' matches.
-                        If C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs) = C1TrueDBGrid6.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs).ToString Then
-                            acomp(vs1) = True
-                        End If
+                        ' A field matches when row vs of grid 1 holds a value that the field has on
+                        ' any row of grid 6. Both sides are compared as cell text, so the displayed
+                        ' formatting of a value decides whether it matches.
+                        For vs2 = 0 To C1TrueDBGrid6.Splits(0).Rows.Count - 1
+                            If C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs) = C1TrueDBGrid6.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs2).ToString Then
+                                acomp(vs1) = True
+                                Exit For
+                            End If
+                        Next
                     Next
                     ' All-fields rule: a row is kept only when every selected field matched.
                     If RadioButton2.Checked = True Then
@@ -157,11 +159,14 @@ Public Class FormExternal
                 For vs = 0 To C1TrueDBGrid6.Splits(0).Rows.Count - 1
                     For vs1 = 0 To C1MultiSelect1.SelectedItems.Count - 1
                         acomp(vs1) = False
-                        ' Same pairing the other way round: row vs of grid 6 is checked against
-                        ' row vs of grid 1, and matches fill grid 4.
-                        If C1TrueDBGrid6.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs) = C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs).ToString Then
-                            acomp(vs1) = True
-                        End If
+                        ' The same search the other way round: row vs of grid 6 is checked against
+                        ' every row of grid 1, and matches fill grid 4.
+                        For vs2 = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
+                            If C1TrueDBGrid6.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs) = C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs2).ToString Then
+                                acomp(vs1) = True
+                                Exit For
+                            End If
+                        Next
                     Next
                     If RadioButton2.Checked = True Then
                         Dim bt As Boolean = False
@@ -233,27 +238,28 @@ Public Class FormExternal
 
                 Dim drnewa As DataRow
                 drnewa = datablecombine.NewRow
-                Dim notfound As Boolean = False
+                Dim notfound As Boolean = True
 
                 For vssa = 0 To C1TrueDBGrid4.Splits(0).DisplayColumns.Count - 1
                     drnewa(vssa) = C1TrueDBGrid4.Splits(0).DisplayColumns(vssa).DataColumn.CellText(vss1)
                 Next
-                ' A grid 4 row is appended at most once, because after the add notfound resets and
-                ' Exit For leaves this loop. If grid 3 has no rows this loop never runs, so no
-                ' grid 4 row reaches the combined table.
+                ' A grid 4 row is appended once, unless some grid 3 row holds the same text in
+                ' every column. With no grid 3 rows it is always appended.
                 For vssaa = 0 To C1TrueDBGrid3.Splits(0).Rows.Count - 1
+                    notfound = False
                     For vssah = 0 To C1TrueDBGrid3.Splits(0).DisplayColumns.Count - 1
-                        If (drnewa(vssah) <> C1TrueDBGrid3.Splits(0).DisplayColumns(vssah).DataColumn.CellText(vss1)) Then
+                        If (drnewa(vssah) <> C1TrueDBGrid3.Splits(0).DisplayColumns(vssah).DataColumn.CellText(vssaa)) Then
                             notfound = True ' => does not exist return
                             Exit For
                         End If
                     Next
-                    If (notfound = True) Then 'row notfound in dt1
-                        datablecombine.Rows.Add(drnewa)
-                        notfound = False
+                    If (notfound = False) Then 'row found in dt1
                         Exit For
                     End If
                 Next
+                If (notfound = True) Then 'row notfound in dt1
+                    datablecombine.Rows.Add(drnewa)
+                End If
             Next
             C1TrueDBGrid5.DataSource = datablecombine
 
@@ -273,9 +279,12 @@ Public Class FormExternal
                 For vs = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
                     For vs1 = 0 To C1MultiSelect1.SelectedItems.Count - 1
                         acomp(vs1) = False
-                        If C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs) = C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs).ToString Then
-                            acomp(vs1) = True
-                        End If
+                        For vs2 = 0 To C1TrueDBGrid2.Splits(0).Rows.Count - 1
+                            If C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs) = C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs2).ToString Then
+                                acomp(vs1) = True
+                                Exit For
+                            End If
+                        Next
                     Next
                     If RadioButton2.Checked = True Then
                         Dim bt As Boolean = False
@@ -333,9 +342,12 @@ Public Class FormExternal
                 For vs = 0 To C1TrueDBGrid2.Splits(0).Rows.Count - 1
                     For vs1 = 0 To C1MultiSelect1.SelectedItems.Count - 1
                         acomp(vs1) = False
-                        If C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs) = C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs).ToString Then
-                            acomp(vs1) = True
-                        End If
+                        For vs2 = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
+                            If C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs) = C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs2).ToString Then
+                                acomp(vs1) = True
+                                Exit For
+                            End If
+                        Next
                     Next
                     If RadioButton2.Checked = True Then
                         Dim bt As Boolean = False
@@ -402,24 +414,26 @@ Public Class FormExternal
 
                 Dim drnewa As DataRow
                 drnewa = datablecombine.NewRow
-                Dim notfound As Boolean = False
+                Dim notfound As Boolean = True
 
                 For vssa = 0 To C1TrueDBGrid4.Splits(0).DisplayColumns.Count - 1
                     drnewa(vssa) = C1TrueDBGrid4.Splits(0).DisplayColumns(vssa).DataColumn.CellText(vss1)
                 Next
                 For vssaa = 0 To C1TrueDBGrid3.Splits(0).Rows.Count - 1
+                    notfound = False
                     For vssah = 0 To C1TrueDBGrid3.Splits(0).DisplayColumns.Count - 1
-                        If (drnewa(vssah) <> C1TrueDBGrid3.Splits(0).DisplayColumns(vssah).DataColumn.CellText(vss1)) Then
+                        If (drnewa(vssah) <> C1TrueDBGrid3.Splits(0).DisplayColumns(vssah).DataColumn.CellText(vssaa)) Then
                             notfound = True ' => does not exist return
                             Exit For
                         End If
                     Next
-                    If (notfound = True) Then 'row notfound in dt1
-                        datablecombine.Rows.Add(drnewa)
-                        notfound = False
+                    If (notfound = False) Then 'row found in dt1
                         Exit For
                     End If
                 Next
+                If (notfound = True) Then 'row notfound in dt1
+                    datablecombine.Rows.Add(drnewa)
+                End If
             Next
             C1TrueDBGrid5.DataSource = datablecombine
             Dim dv As DataView = datablecombine.AsDataView()
@@ -539,17 +553,19 @@ Public Class FormExternal
 
         For Each row In C1TrueDBGrid1.SelectedRows
             If i > 0 Then
-                ' Column iii of grid 1 supplies the values. Each value is wrapped in single quotes
-                ' and joined with commas, so A and B give 'A','B'. i starts at 0, so the first
-                ' value gets no leading comma.
-                yx += ",'" + (C1TrueDBGrid1.Columns(iii).CellText(row)) + "'"
+                ' Column iii of grid 1 supplies the values. Each value is wrapped in single quotes,
+                ' with its own quotes doubled, and joined with commas, so A and B'C give
+                ' 'A','B''C'. i starts at 0, so the first value gets no leading comma.
+                yx += ",'" + (C1TrueDBGrid1.Columns(iii).CellText(row)).Replace("'", "''") + "'"
             Else
-                yx = "'" + (C1TrueDBGrid1.Columns(iii).CellText(row)) + "'"
+                yx = "'" + (C1TrueDBGrid1.Columns(iii).CellText(row)).Replace("'", "''") + "'"
             End If
 
             i += 1
         Next
         MsgBox(yx)
+        ' With no selected rows there is no value to filter by.
+        If yx = "" Then Exit Sub
         ' AOP5A is reread from the startup folder into the same DataSet after Clear, so the filter
         ' works on freshly loaded rows.
         fsLinkCHPT = New System.IO.FileStream(Application.StartupPath() & "\AOP5A.xml", IO.FileMode.Open)
@@ -563,9 +579,9 @@ Public Class FormExternal
 
         Dim strText As String
         strText = yx
-        ' With no selected rows yx is empty and Split returns one empty item. Each clause then
-        ' becomes "col=", and setting RowFilter throws.
-        Dim strArry() As String = strText.Split(",")
+        ' Only a comma between a closing and an opening quote parts two values, so a comma
+        ' within a value stays in it.
+        Dim strArry() As String = System.Text.RegularExpressions.Regex.Split(strText, "(?<='),(?=')")
         Dim condress As String = ""
         Dim condessar As String = ""
         Dim st As String
@@ -592,7 +608,8 @@ Public Class FormExternal
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
         ' Positions 0 to 9 become the grid 1 column index used by Button2_Click_1. Any other
-        ' position, including -1 for no selection, leaves iii unchanged.
+        ' position, including -1 for no selection, leaves iii unchanged. Once Load ComboBox has
+        ' run, the items are grid 1 captions, and the picked caption names the column.
         If ComboBox2.SelectedIndex = 0 Then
             iii = 0
         ElseIf ComboBox2.SelectedIndex = 1 Then
@@ -614,6 +631,8 @@ Public Class FormExternal
         ElseIf ComboBox2.SelectedIndex = 9 Then
             iii = 9
         End If
+        Dim picked As C1DataColumn = C1TrueDBGrid1.Columns(CStr(ComboBox2.SelectedItem))
+        If picked IsNot Nothing Then iii = C1TrueDBGrid1.Columns.IndexOf(picked)
     End Sub
 
     Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click

@@ -30,6 +30,22 @@ Public Class FormExternalTests
     End Sub
 
     <Fact>
+    Public Sub Search_finds_matches_at_other_positions_and_leaves_out_rows_shown_already()
+        ' The database and the second file each lose their second row and take their first last.
+        For Each list In {Form.dtsetLinkAOP5.Tables(0), Form.dtsetLinkCTRY.Tables(0)}
+            list.Rows.Add(list.Rows(0).ItemArray)
+            list.Rows.RemoveAt(1)
+            list.Rows.RemoveAt(0)
+        Next
+        Tick(Form.C1MultiSelect1, "QTY")
+        Form.Button1.PerformClick()
+        Assert.Equal({"5820-01-111-0001", "5820-01-111-0003", "5820-01-111-0004", "5820-01-111-0005", "5820-01-111-0003", "5820-01-111-0040"}, Texts(Form.C1TrueDBGrid5, "NSN"))
+        Form.RadioButton4.Checked = True
+        Form.Button1.PerformClick()
+        Assert.Equal({"5820-01-111-0000", "5820-01-111-0001", "5820-01-111-0003", "5820-01-111-0004", "5820-01-111-0004", "5820-01-111-0005"}, Texts(Form.C1TrueDBGrid5, "NSN"))
+    End Sub
+
+    <Fact>
     Public Sub All_fields_rule_keeps_fewer_rows_than_any_field_rule()
         Tick(Form.C1MultiSelect1, "NSN", "QTY")
         Form.Button1.PerformClick()
@@ -57,17 +73,31 @@ Public Class FormExternalTests
         Dim table = Form.C1TrueDBGrid1.Controls.OfType(Of DataGridView)().Single()
         table.Rows(0).Selected = True
         table.Rows(2).Selected = True
-        ' Closes the message box that the click shows.
-        Dim closer As New Timer With {.Interval = 200}
-        AddHandler closer.Tick, Sub()
-                                    For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot Form).ToList()
-                                        box.Close()
-                                    Next
-                                End Sub
-        closer.Start()
-        Form.Button2.PerformClick()
-        closer.Stop()
+        ClickClosingBoxes(Form.Button2)
         Assert.Equal("'5820-01-111-0001','5820-01-111-0003'", Form.yx)
         Assert.Equal({"5820-01-111-0001", "5820-01-111-0003"}, Texts(Form.C1TrueDBGrid5, "NSN"))
+    End Sub
+
+    <Fact>
+    Public Sub Second_search_takes_the_picked_caption_s_column_and_quotes_any_value()
+        ClickClosingBoxes(Form.Button2)
+        Assert.Equal("", Form.yx)
+        Assert.Equal(0, Form.C1TrueDBGrid5.Splits(0).Rows.Count)
+        ' A Main.xml of a folder of its own offers two fields.
+        Dim folder = System.IO.Directory.CreateDirectory(System.IO.Path.Combine(System.IO.Path.GetTempPath(), System.IO.Path.GetRandomFileName())).FullName
+        System.IO.File.WriteAllText(System.IO.Path.Combine(folder, "Main.xml"), "<Main><Fields><COUNTRY /><NAME /></Fields></Main>")
+        Dim start = Environment.CurrentDirectory
+        Environment.CurrentDirectory = folder
+        Form.Button3.PerformClick()
+        Environment.CurrentDirectory = start
+        System.IO.Directory.Delete(folder, True)
+        Form.ComboBox2.SelectedIndex = 1
+        Form.dtsetLinkCHPT.Tables(0).Rows(2)("NAME") = "O'NEIL HEADSET"
+        Dim table = Form.C1TrueDBGrid1.Controls.OfType(Of DataGridView)().Single()
+        table.Rows(0).Selected = True
+        table.Rows(2).Selected = True
+        ClickClosingBoxes(Form.Button2)
+        Assert.Equal("'RADIO SET, HF','O''NEIL HEADSET'", Form.yx)
+        Assert.Equal({"5820-01-111-0001"}, Texts(Form.C1TrueDBGrid5, "NSN"))
     End Sub
 End Class

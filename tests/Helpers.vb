@@ -36,4 +36,20 @@ Module Helpers
     Function Shown(ByVal grid As C1TrueDBGrid) As Boolean()
         Return Enumerable.Range(0, grid.Splits(0).Rows.Count).Select(Function(row) grid.Splits(0).Rows(row).Visible).ToArray()
     End Function
+
+    ''' <summary>Clicks the button, closing each message box that the click shows.</summary>
+    Sub ClickClosingBoxes(ByVal button As Button)
+        Dim closer As New Timer With {.Interval = 200}
+        AddHandler closer.Tick, Sub()
+                                    For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot button.FindForm()).ToList()
+                                        box.Close()
+                                    Next
+                                End Sub
+        closer.Start()
+        Try
+            button.PerformClick()
+        Finally
+            closer.Stop()
+        End Try
+    End Sub
 End Module
