@@ -2,27 +2,27 @@ Imports C1
 Imports System.IO
 Public Class Form1
 
-    Public fsLinkCHPT As FileStream
-    Public dtsetLinkCHPT As DataSet = New DataSet
-    Public fsLinkCTRY As FileStream
-    Public dtsetLinkCTRY As DataSet = New DataSet
+    Public fsLinkAOP5A As FileStream
+    Public dtsetLinkAOP5A As DataSet = New DataSet
+    Public fsLinkAOP5B As FileStream
+    Public dtsetLinkAOP5B As DataSet = New DataSet
     Public vc11 As Integer = 0
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        fsLinkCHPT = New FileStream(Application.StartupPath & "\AOP5A.xml", FileMode.Open)
+        fsLinkAOP5A = New FileStream(Application.StartupPath & "\AOP5A.xml", FileMode.Open)
 
-        dtsetLinkCHPT.Clear()
-        dtsetLinkCHPT.ReadXml(fsLinkCHPT)
-        fsLinkCHPT.Close()
-        C1TrueDBGrid1.DataSource = dtsetLinkCHPT.Tables(0)
+        dtsetLinkAOP5A.Clear()
+        dtsetLinkAOP5A.ReadXml(fsLinkAOP5A)
+        fsLinkAOP5A.Close()
+        C1TrueDBGrid1.DataSource = dtsetLinkAOP5A.Tables(0)
 
-        fsLinkCTRY = New FileStream(Application.StartupPath & "\AOP5B.xml", FileMode.Open)
+        fsLinkAOP5B = New FileStream(Application.StartupPath & "\AOP5B.xml", FileMode.Open)
 
-        dtsetLinkCTRY.Clear()
-        dtsetLinkCTRY.ReadXml(fsLinkCTRY)
-        fsLinkCTRY.Close()
-        C1TrueDBGrid2.DataSource = dtsetLinkCTRY.Tables(0)
+        dtsetLinkAOP5B.Clear()
+        dtsetLinkAOP5B.ReadXml(fsLinkAOP5B)
+        fsLinkAOP5B.Close()
+        C1TrueDBGrid2.DataSource = dtsetLinkAOP5B.Tables(0)
 
         For xCnt As Integer = 0 To C1TrueDBGrid1.Columns.Count - 1
 
@@ -85,20 +85,20 @@ Public Class Form1
         'Need so that old Grid1 SORT mechanism will work
         'if I "Filter" and then Press Reset Grid1
 
-        fsLinkCHPT = New FileStream(Application.StartupPath & "\AOP5A.xml", FileMode.Open)
+        fsLinkAOP5A = New FileStream(Application.StartupPath & "\AOP5A.xml", FileMode.Open)
 
         ' Clear drops the old rows so the reread replaces them instead of adding to them.
-        dtsetLinkCHPT.Clear()
-        dtsetLinkCHPT.ReadXml(fsLinkCHPT)
-        fsLinkCHPT.Close()
-        C1TrueDBGrid1.DataSource = dtsetLinkCHPT.Tables(0)
+        dtsetLinkAOP5A.Clear()
+        dtsetLinkAOP5A.ReadXml(fsLinkAOP5A)
+        fsLinkAOP5A.Close()
+        C1TrueDBGrid1.DataSource = dtsetLinkAOP5A.Tables(0)
 
-        fsLinkCTRY = New FileStream(Application.StartupPath & "\AOP5B.xml", FileMode.Open)
+        fsLinkAOP5B = New FileStream(Application.StartupPath & "\AOP5B.xml", FileMode.Open)
 
-        dtsetLinkCTRY.Clear()
-        dtsetLinkCTRY.ReadXml(fsLinkCTRY)
-        fsLinkCTRY.Close()
-        C1TrueDBGrid2.DataSource = dtsetLinkCTRY.Tables(0)
+        dtsetLinkAOP5B.Clear()
+        dtsetLinkAOP5B.ReadXml(fsLinkAOP5B)
+        fsLinkAOP5B.Close()
+        C1TrueDBGrid2.DataSource = dtsetLinkAOP5B.Tables(0)
 
         ' The picker offers grid 1's captions again, as when the form opened.
         C1MultiSelect1.Items.Clear()

@@ -5,12 +5,12 @@ Public Class FormExternal
     ''' Each stream is opened, read and closed inside one handler, so none stays open between
     ''' events.
     ''' </summary>
-    Public fsLinkCHPT As IO.FileStream
-    Public dtsetLinkCHPT As DataSet = New DataSet
-    Public fsLinkCTRY As IO.FileStream
-    Public dtsetLinkCTRY As DataSet = New DataSet
-    Public fsLinkAOP5 As IO.FileStream
-    Public dtsetLinkAOP5 As DataSet = New DataSet
+    Public fsLinkAOP5A As IO.FileStream
+    Public dtsetLinkAOP5A As DataSet = New DataSet
+    Public fsLinkAOP5B As IO.FileStream
+    Public dtsetLinkAOP5B As DataSet = New DataSet
+    Public fsLinkAOP5C As IO.FileStream
+    Public dtsetLinkAOP5C As DataSet = New DataSet
     Public vc11 As Integer = 0
 
     ''' <summary>
@@ -18,18 +18,18 @@ Public Class FormExternal
     ''' shared column names and builds the hidden result grids from the source column layouts.
     ''' </summary>
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        fsLinkCHPT = New System.IO.FileStream(Application.StartupPath() & "..\..\..\AOP5A.xml", IO.FileMode.Open)
+        fsLinkAOP5A = New System.IO.FileStream(Application.StartupPath() & "..\..\..\AOP5A.xml", IO.FileMode.Open)
         ' Clearing before ReadXml keeps rows of an earlier load from mixing with the new ones.
         ' FileMode.Open requires the file to exist already.
-        dtsetLinkCHPT.Clear()
-        dtsetLinkCHPT.ReadXml(fsLinkCHPT)
-        fsLinkCHPT.Close()
-        C1TrueDBGrid1.DataSource = dtsetLinkCHPT.Tables(0)
-        fsLinkCTRY = New System.IO.FileStream(Application.StartupPath() & "..\..\..\AOP5B.xml", IO.FileMode.Open)
-        dtsetLinkCTRY.Clear()
-        dtsetLinkCTRY.ReadXml(fsLinkCTRY)
-        fsLinkCTRY.Close()
-        C1TrueDBGrid2.DataSource = dtsetLinkCTRY.Tables(0)
+        dtsetLinkAOP5A.Clear()
+        dtsetLinkAOP5A.ReadXml(fsLinkAOP5A)
+        fsLinkAOP5A.Close()
+        C1TrueDBGrid1.DataSource = dtsetLinkAOP5A.Tables(0)
+        fsLinkAOP5B = New System.IO.FileStream(Application.StartupPath() & "..\..\..\AOP5B.xml", IO.FileMode.Open)
+        dtsetLinkAOP5B.Clear()
+        dtsetLinkAOP5B.ReadXml(fsLinkAOP5B)
+        fsLinkAOP5B.Close()
+        C1TrueDBGrid2.DataSource = dtsetLinkAOP5B.Tables(0)
         Dim vs As Integer
         Dim vss As Integer
         Dim vssw As Integer
@@ -45,11 +45,11 @@ Public Class FormExternal
             Next
         Next
         ' The third file is read from the startup folder itself.
-        fsLinkAOP5 = New System.IO.FileStream(Application.StartupPath() & "\AOP5C.xml", IO.FileMode.Open)
-        dtsetLinkAOP5.Clear()
-        dtsetLinkAOP5.ReadXml(fsLinkAOP5)
-        fsLinkAOP5.Close()
-        Dim dt As DataTable = dtsetLinkAOP5.Tables(0)
+        fsLinkAOP5C = New System.IO.FileStream(Application.StartupPath() & "\AOP5C.xml", IO.FileMode.Open)
+        dtsetLinkAOP5C.Clear()
+        dtsetLinkAOP5C.ReadXml(fsLinkAOP5C)
+        fsLinkAOP5C.Close()
+        Dim dt As DataTable = dtsetLinkAOP5C.Tables(0)
 
         C1TrueDBGrid6.DataSource = dt
         C1MultiSelect1.TagWrap = True
@@ -452,16 +452,16 @@ Public Class FormExternal
     ''' shared ones. Items are appended without clearing earlier ones.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        fsLinkCHPT = New System.IO.FileStream(Application.StartupPath() & "\AOP5A.xml", IO.FileMode.Open)
-        dtsetLinkCHPT.Clear()
-        dtsetLinkCHPT.ReadXml(fsLinkCHPT)
-        fsLinkCHPT.Close()
-        C1TrueDBGrid1.DataSource = dtsetLinkCHPT.Tables(0)
-        fsLinkCTRY = New System.IO.FileStream(Application.StartupPath() & "\AOP5B.xml", IO.FileMode.Open)
-        dtsetLinkCTRY.Clear()
-        dtsetLinkCTRY.ReadXml(fsLinkCTRY)
-        fsLinkCTRY.Close()
-        C1TrueDBGrid2.DataSource = dtsetLinkCTRY.Tables(0)
+        fsLinkAOP5A = New System.IO.FileStream(Application.StartupPath() & "\AOP5A.xml", IO.FileMode.Open)
+        dtsetLinkAOP5A.Clear()
+        dtsetLinkAOP5A.ReadXml(fsLinkAOP5A)
+        fsLinkAOP5A.Close()
+        C1TrueDBGrid1.DataSource = dtsetLinkAOP5A.Tables(0)
+        fsLinkAOP5B = New System.IO.FileStream(Application.StartupPath() & "\AOP5B.xml", IO.FileMode.Open)
+        dtsetLinkAOP5B.Clear()
+        dtsetLinkAOP5B.ReadXml(fsLinkAOP5B)
+        fsLinkAOP5B.Close()
+        C1TrueDBGrid2.DataSource = dtsetLinkAOP5B.Tables(0)
         Dim vs As Integer
         For vs = 0 To C1TrueDBGrid1.Columns.Count - 1
             C1MultiSelect1.Items.Add(C1TrueDBGrid1.Columns(vs).Caption)
@@ -568,12 +568,12 @@ Public Class FormExternal
         If yx = "" Then Exit Sub
         ' AOP5A is reread from the startup folder into the same DataSet after Clear, so the filter
         ' works on freshly loaded rows.
-        fsLinkCHPT = New System.IO.FileStream(Application.StartupPath() & "\AOP5A.xml", IO.FileMode.Open)
-        dtsetLinkCHPT.Clear()
-        dtsetLinkCHPT.ReadXml(fsLinkCHPT)
-        fsLinkCHPT.Close()
+        fsLinkAOP5A = New System.IO.FileStream(Application.StartupPath() & "\AOP5A.xml", IO.FileMode.Open)
+        dtsetLinkAOP5A.Clear()
+        dtsetLinkAOP5A.ReadXml(fsLinkAOP5A)
+        fsLinkAOP5A.Close()
         Dim datatablt As DataTable
-        datatablt = dtsetLinkCHPT.Tables(0)
+        datatablt = dtsetLinkAOP5A.Tables(0)
 
 
 

@@ -32,7 +32,7 @@ Public Class FormExternalTests
     <Fact>
     Public Sub Search_finds_matches_at_other_positions_and_leaves_out_rows_shown_already()
         ' The database and the second file each lose their second row and take their first last.
-        For Each list In {Form.dtsetLinkAOP5.Tables(0), Form.dtsetLinkCTRY.Tables(0)}
+        For Each list In {Form.dtsetLinkAOP5C.Tables(0), Form.dtsetLinkAOP5B.Tables(0)}
             list.Rows.Add(list.Rows(0).ItemArray)
             list.Rows.RemoveAt(1)
             list.Rows.RemoveAt(0)
@@ -92,7 +92,7 @@ Public Class FormExternalTests
         Environment.CurrentDirectory = start
         System.IO.Directory.Delete(folder, True)
         Form.ComboBox2.SelectedIndex = 1
-        Form.dtsetLinkCHPT.Tables(0).Rows(2)("NAME") = "O'NEIL HEADSET"
+        Form.dtsetLinkAOP5A.Tables(0).Rows(2)("NAME") = "O'NEIL HEADSET"
         Dim table = Form.C1TrueDBGrid1.Controls.OfType(Of DataGridView)().Single()
         table.Rows(0).Selected = True
         table.Rows(2).Selected = True
