@@ -83,125 +83,120 @@ Public Class FormExternal
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If RadioButton3.Checked = True And RadioButton5.Checked = True Then
-            Dim vs As Integer
-            Dim vs1 As Integer
-            For vs = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
-            Next
+            Dim row As Integer
+            Dim field As Integer
             C1TrueDBGrid3.Rows.Clear()
             ' With no selected field the array is empty (upper bound -1). The guard below then
             ' skips matching and leaves grids 3 and 4 empty.
-            Dim acomp(C1MultiSelect1.SelectedItems.Count - 1) As Boolean
+            Dim fieldMatched(C1MultiSelect1.SelectedItems.Count - 1) As Boolean
             C1TrueDBGrid4.Rows.Clear()
-            Dim ocomp(C1MultiSelect1.SelectedItems.Count - 1) As Boolean
             If C1MultiSelect1.SelectedItems.Count > 0 Then
-                For vs = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
-                    For vs1 = 0 To C1MultiSelect1.SelectedItems.Count - 1
-                        acomp(vs1) = False
-                        ' A field matches when row vs of grid 1 holds a value that the field has on
+                For row = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
+                    For field = 0 To C1MultiSelect1.SelectedItems.Count - 1
+                        fieldMatched(field) = False
+                        ' A field matches when the grid 1 row holds a value that the field has on
                         ' any row of grid 6. Both sides are compared as cell text, so the displayed
                         ' formatting of a value decides whether it matches.
-                        For vs2 = 0 To C1TrueDBGrid6.Splits(0).Rows.Count - 1
-                            If C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs) = C1TrueDBGrid6.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs2).ToString Then
-                                acomp(vs1) = True
+                        For otherRow = 0 To C1TrueDBGrid6.Splits(0).Rows.Count - 1
+                            If C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(field).Value.ToString).CellText(row) = C1TrueDBGrid6.Columns(C1MultiSelect1.SelectedItems(field).Value.ToString).CellText(otherRow) Then
+                                fieldMatched(field) = True
                                 Exit For
                             End If
                         Next
                     Next
                     ' All-fields rule: a row is kept only when every selected field matched.
                     If RadioButton2.Checked = True Then
-                        Dim bt As Boolean = False
-                        For vsb = 0 To acomp.Count - 1
-                            If acomp(vsb) = False Then
+                        Dim leftOut As Boolean = False
+                        For flag = 0 To fieldMatched.Count - 1
+                            If fieldMatched(flag) = False Then
                                 'This means data in all selected field not match so break
-                                bt = True
+                                leftOut = True
                                 Exit For
                             End If
                         Next
-                        If bt = False Then
+                        If leftOut = False Then
                             Dim dr As DataRow
                             ' The new row copies every display column of the source row by
                             ' position.
                             dr = C1TrueDBGrid3.NewRow
-                            Dim vv As Integer
-                            For vv = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
-                                dr(vv) = C1TrueDBGrid1.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                            Dim column As Integer
+                            For column = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
+                                dr(column) = C1TrueDBGrid1.Splits(0).DisplayColumns(column).DataColumn.CellText(row)
                             Next
                             C1TrueDBGrid3.Rows.Add(dr)
                         End If
                     End If
-                    ' Any-field rule: bt stays True while nothing matched. The first matching
+                    ' Any-field rule: leftOut stays True while nothing matched. The first matching
                     ' field clears it and the row is kept.
                     If RadioButton1.Checked = True Then
-                        Dim bt As Boolean = True
-                        For vsb = 0 To acomp.Count - 1
-                            If acomp(vsb) = True Then
+                        Dim leftOut As Boolean = True
+                        For flag = 0 To fieldMatched.Count - 1
+                            If fieldMatched(flag) = True Then
                                 'This means data in all selected field at least one filed not match so not break not include
-                                bt = False
+                                leftOut = False
                                 Exit For
                             End If
                         Next
-                        If bt = False Then
+                        If leftOut = False Then
                             Dim dr As DataRow
                             dr = C1TrueDBGrid3.NewRow
-                            Dim vv As Integer
-                            For vv = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
-                                dr(vv) = C1TrueDBGrid1.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                            Dim column As Integer
+                            For column = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
+                                dr(column) = C1TrueDBGrid1.Splits(0).DisplayColumns(column).DataColumn.CellText(row)
                             Next
                             C1TrueDBGrid3.Rows.Add(dr)
                         End If
                     End If
                 Next
             End If
-            For vs = 0 To C1TrueDBGrid6.Splits(0).Rows.Count - 1
-            Next
             C1TrueDBGrid4.Rows.Clear()
             If C1MultiSelect1.SelectedItems.Count > 0 Then
-                For vs = 0 To C1TrueDBGrid6.Splits(0).Rows.Count - 1
-                    For vs1 = 0 To C1MultiSelect1.SelectedItems.Count - 1
-                        acomp(vs1) = False
-                        ' The same search the other way round: row vs of grid 6 is checked against
+                For row = 0 To C1TrueDBGrid6.Splits(0).Rows.Count - 1
+                    For field = 0 To C1MultiSelect1.SelectedItems.Count - 1
+                        fieldMatched(field) = False
+                        ' The same search the other way round: each row of grid 6 is checked against
                         ' every row of grid 1, and matches fill grid 4.
-                        For vs2 = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
-                            If C1TrueDBGrid6.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs) = C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs2).ToString Then
-                                acomp(vs1) = True
+                        For otherRow = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
+                            If C1TrueDBGrid6.Columns(C1MultiSelect1.SelectedItems(field).Value.ToString).CellText(row) = C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(field).Value.ToString).CellText(otherRow) Then
+                                fieldMatched(field) = True
                                 Exit For
                             End If
                         Next
                     Next
                     If RadioButton2.Checked = True Then
-                        Dim bt As Boolean = False
-                        For vsb = 0 To acomp.Count - 1
-                            If acomp(vsb) = False Then
+                        Dim leftOut As Boolean = False
+                        For flag = 0 To fieldMatched.Count - 1
+                            If fieldMatched(flag) = False Then
                                 'This means data in all selected field not match so break
-                                bt = True
+                                leftOut = True
                                 Exit For
                             End If
                         Next
-                        If bt = False Then
+                        If leftOut = False Then
                             Dim dr As DataRow
                             dr = C1TrueDBGrid4.NewRow
-                            Dim vv As Integer
-                            For vv = 0 To C1TrueDBGrid6.Splits(0).DisplayColumns.Count - 1
-                                dr(vv) = C1TrueDBGrid6.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                            Dim column As Integer
+                            For column = 0 To C1TrueDBGrid6.Splits(0).DisplayColumns.Count - 1
+                                dr(column) = C1TrueDBGrid6.Splits(0).DisplayColumns(column).DataColumn.CellText(row)
                             Next
                             C1TrueDBGrid4.Rows.Add(dr)
                         End If
                     End If
                     If RadioButton1.Checked = True Then
-                        Dim bt As Boolean = True
-                        For vsb = 0 To acomp.Count - 1
-                            If acomp(vsb) = True Then
+                        Dim leftOut As Boolean = True
+                        For flag = 0 To fieldMatched.Count - 1
+                            If fieldMatched(flag) = True Then
                                 'This means data in all selected field at least one filed not match so not break not include
-                                bt = False
+                                leftOut = False
                                 Exit For
                             End If
                         Next
-                        If bt = False Then
+                        If leftOut = False Then
                             Dim dr As DataRow
                             dr = C1TrueDBGrid4.NewRow
-                            Dim vv As Integer
-                            For vv = 0 To C1TrueDBGrid6.Splits(0).DisplayColumns.Count - 1
-                                dr(vv) = C1TrueDBGrid6.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                            Dim column As Integer
+                            For column = 0 To C1TrueDBGrid6.Splits(0).DisplayColumns.Count - 1
+                                dr(column) = C1TrueDBGrid6.Splits(0).DisplayColumns(column).DataColumn.CellText(row)
                             Next
                             C1TrueDBGrid4.Rows.Add(dr)
                         End If
@@ -210,45 +205,43 @@ Public Class FormExternal
             End If
             ' The combined table takes its column names from grid 6. Every column gets the data
             ' type of grid 6's first display column.
-            Dim datablecombine As DataTable
-            datablecombine = New DataTable
+            Dim combinedTable As DataTable
+            combinedTable = New DataTable
 
-            Dim vs3 As DataColumn
-            For vvv = 0 To C1TrueDBGrid6.Splits(0).DisplayColumns.Count - 1
-                vs3 = New DataColumn
-                vs3.ColumnName = C1TrueDBGrid6.Splits(0).DisplayColumns(vvv).Name
-                vs3.Caption = vs3.ColumnName
+            Dim combinedColumn As DataColumn
+            For column = 0 To C1TrueDBGrid6.Splits(0).DisplayColumns.Count - 1
+                combinedColumn = New DataColumn
+                combinedColumn.ColumnName = C1TrueDBGrid6.Splits(0).DisplayColumns(column).Name
+                combinedColumn.Caption = combinedColumn.ColumnName
 
-                vs3.DataType = C1TrueDBGrid6.Splits(0).DisplayColumns(0).DataColumn.DataType
-                datablecombine.Columns.Add(vs3)
+                combinedColumn.DataType = C1TrueDBGrid6.Splits(0).DisplayColumns(0).DataColumn.DataType
+                combinedTable.Columns.Add(combinedColumn)
             Next
-            Dim drnew As DataRow
+            Dim firstListRow As DataRow
             ' Every grid 3 row goes into the combined table first, copied by column position. Grid
             ' 3 must not have more display columns than the combined table has columns, or the
             ' indexed assignment fails.
-            For vss = 0 To C1TrueDBGrid3.Splits(0).Rows.Count - 1
-                drnew = datablecombine.NewRow
-                For vssw = 0 To C1TrueDBGrid3.Splits(0).DisplayColumns.Count - 1
-                    drnew(vssw) = C1TrueDBGrid3.Splits(0).DisplayColumns(vssw).DataColumn.CellText(vss)
+            For firstMatch = 0 To C1TrueDBGrid3.Splits(0).Rows.Count - 1
+                firstListRow = combinedTable.NewRow
+                For column = 0 To C1TrueDBGrid3.Splits(0).DisplayColumns.Count - 1
+                    firstListRow(column) = C1TrueDBGrid3.Splits(0).DisplayColumns(column).DataColumn.CellText(firstMatch)
                 Next
-                datablecombine.Rows.Add(drnew)
+                combinedTable.Rows.Add(firstListRow)
             Next
-            For vss1 = 0 To C1TrueDBGrid4.Splits(0).Rows.Count - 1
-                Dim c1twoth As C1.Win.C1TrueDBGrid.C1TrueDBGrid = New C1.Win.C1TrueDBGrid.C1TrueDBGrid
-
-                Dim drnewa As DataRow
-                drnewa = datablecombine.NewRow
+            For otherMatch = 0 To C1TrueDBGrid4.Splits(0).Rows.Count - 1
+                Dim otherListRow As DataRow
+                otherListRow = combinedTable.NewRow
                 Dim notfound As Boolean = True
 
-                For vssa = 0 To C1TrueDBGrid4.Splits(0).DisplayColumns.Count - 1
-                    drnewa(vssa) = C1TrueDBGrid4.Splits(0).DisplayColumns(vssa).DataColumn.CellText(vss1)
+                For column = 0 To C1TrueDBGrid4.Splits(0).DisplayColumns.Count - 1
+                    otherListRow(column) = C1TrueDBGrid4.Splits(0).DisplayColumns(column).DataColumn.CellText(otherMatch)
                 Next
                 ' A grid 4 row is appended once, unless some grid 3 row holds the same text in
                 ' every column. With no grid 3 rows it is always appended.
-                For vssaa = 0 To C1TrueDBGrid3.Splits(0).Rows.Count - 1
+                For firstMatch = 0 To C1TrueDBGrid3.Splits(0).Rows.Count - 1
                     notfound = False
-                    For vssah = 0 To C1TrueDBGrid3.Splits(0).DisplayColumns.Count - 1
-                        If (drnewa(vssah) <> C1TrueDBGrid3.Splits(0).DisplayColumns(vssah).DataColumn.CellText(vssaa)) Then
+                    For column = 0 To C1TrueDBGrid3.Splits(0).DisplayColumns.Count - 1
+                        If (otherListRow(column) <> C1TrueDBGrid3.Splits(0).DisplayColumns(column).DataColumn.CellText(firstMatch)) Then
                             notfound = True ' => does not exist return
                             Exit For
                         End If
@@ -258,171 +251,164 @@ Public Class FormExternal
                     End If
                 Next
                 If (notfound = True) Then 'row notfound in dt1
-                    datablecombine.Rows.Add(drnewa)
+                    combinedTable.Rows.Add(otherListRow)
                 End If
             Next
-            C1TrueDBGrid5.DataSource = datablecombine
+            C1TrueDBGrid5.DataSource = combinedTable
 
         ElseIf RadioButton4.Checked = True And RadioButton5.Checked = True Then
             ' Same steps as the first mode with grid 2 in place of grid 6, so the combined table
             ' takes grid 2's columns.
-            Dim vs As Integer
-            Dim vs1 As Integer
+            Dim row As Integer
+            Dim field As Integer
 
-            For vs = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
-            Next
             C1TrueDBGrid3.Rows.Clear()
-            Dim acomp(C1MultiSelect1.SelectedItems.Count - 1) As Boolean
+            Dim fieldMatched(C1MultiSelect1.SelectedItems.Count - 1) As Boolean
             C1TrueDBGrid4.Rows.Clear()
-            Dim ocomp(C1MultiSelect1.SelectedItems.Count - 1) As Boolean
             If C1MultiSelect1.SelectedItems.Count > 0 Then
-                For vs = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
-                    For vs1 = 0 To C1MultiSelect1.SelectedItems.Count - 1
-                        acomp(vs1) = False
-                        For vs2 = 0 To C1TrueDBGrid2.Splits(0).Rows.Count - 1
-                            If C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs) = C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs2).ToString Then
-                                acomp(vs1) = True
+                For row = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
+                    For field = 0 To C1MultiSelect1.SelectedItems.Count - 1
+                        fieldMatched(field) = False
+                        For otherRow = 0 To C1TrueDBGrid2.Splits(0).Rows.Count - 1
+                            If C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(field).Value.ToString).CellText(row) = C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(field).Value.ToString).CellText(otherRow) Then
+                                fieldMatched(field) = True
                                 Exit For
                             End If
                         Next
                     Next
                     If RadioButton2.Checked = True Then
-                        Dim bt As Boolean = False
-                        For vsb = 0 To acomp.Count - 1
-                            If acomp(vsb) = False Then
+                        Dim leftOut As Boolean = False
+                        For flag = 0 To fieldMatched.Count - 1
+                            If fieldMatched(flag) = False Then
                                 'This means data in all selected field not match so break
-                                bt = True
+                                leftOut = True
                                 Exit For
                             End If
                         Next
-                        If bt = False Then
+                        If leftOut = False Then
                             Dim dr As DataRow
                             dr = C1TrueDBGrid3.NewRow
-                            Dim vv As Integer
-                            For vv = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
-                                dr(vv) = C1TrueDBGrid1.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                            Dim column As Integer
+                            For column = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
+                                dr(column) = C1TrueDBGrid1.Splits(0).DisplayColumns(column).DataColumn.CellText(row)
                             Next
                             C1TrueDBGrid3.Rows.Add(dr)
                         End If
-                        If bt = False Then
+                        If leftOut = False Then
                             Dim dr As DataRow
                             dr = C1TrueDBGrid4.NewRow
-                            Dim vv As Integer
-                            For vv = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
-                                dr(vv) = C1TrueDBGrid1.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                            Dim column As Integer
+                            For column = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
+                                dr(column) = C1TrueDBGrid1.Splits(0).DisplayColumns(column).DataColumn.CellText(row)
                             Next
                             C1TrueDBGrid4.Rows.Add(dr)
                         End If
                     End If
                     If RadioButton1.Checked = True Then
-                        Dim bt As Boolean = True
-                        For vsb = 0 To acomp.Count - 1
-                            If acomp(vsb) = True Then
+                        Dim leftOut As Boolean = True
+                        For flag = 0 To fieldMatched.Count - 1
+                            If fieldMatched(flag) = True Then
                                 'This means data in all selected field at least one filed not match so not break not include
-                                bt = False
+                                leftOut = False
                                 Exit For
                             End If
                         Next
-                        If bt = False Then
+                        If leftOut = False Then
                             Dim dr As DataRow
                             dr = C1TrueDBGrid3.NewRow
-                            Dim vv As Integer
-                            For vv = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
-                                dr(vv) = C1TrueDBGrid1.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                            Dim column As Integer
+                            For column = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
+                                dr(column) = C1TrueDBGrid1.Splits(0).DisplayColumns(column).DataColumn.CellText(row)
                             Next
                             C1TrueDBGrid3.Rows.Add(dr)
                         End If
                     End If
                 Next
             End If
-            For vs = 0 To C1TrueDBGrid2.Splits(0).Rows.Count - 1
-            Next
             C1TrueDBGrid4.Rows.Clear()
             If C1MultiSelect1.SelectedItems.Count > 0 Then
-                For vs = 0 To C1TrueDBGrid2.Splits(0).Rows.Count - 1
-                    For vs1 = 0 To C1MultiSelect1.SelectedItems.Count - 1
-                        acomp(vs1) = False
-                        For vs2 = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
-                            If C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs) = C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs2).ToString Then
-                                acomp(vs1) = True
+                For row = 0 To C1TrueDBGrid2.Splits(0).Rows.Count - 1
+                    For field = 0 To C1MultiSelect1.SelectedItems.Count - 1
+                        fieldMatched(field) = False
+                        For otherRow = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
+                            If C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(field).Value.ToString).CellText(row) = C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(field).Value.ToString).CellText(otherRow) Then
+                                fieldMatched(field) = True
                                 Exit For
                             End If
                         Next
                     Next
                     If RadioButton2.Checked = True Then
-                        Dim bt As Boolean = False
-                        For vsb = 0 To acomp.Count - 1
-                            If acomp(vsb) = False Then
+                        Dim leftOut As Boolean = False
+                        For flag = 0 To fieldMatched.Count - 1
+                            If fieldMatched(flag) = False Then
                                 'This means data in all selected field not match so break
-                                bt = True
+                                leftOut = True
                                 Exit For
                             End If
                         Next
-                        If bt = False Then
+                        If leftOut = False Then
                             Dim dr As DataRow
                             dr = C1TrueDBGrid4.NewRow
-                            Dim vv As Integer
-                            For vv = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
-                                dr(vv) = C1TrueDBGrid2.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                            Dim column As Integer
+                            For column = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
+                                dr(column) = C1TrueDBGrid2.Splits(0).DisplayColumns(column).DataColumn.CellText(row)
                             Next
                             C1TrueDBGrid4.Rows.Add(dr)
                         End If
                     End If
                     If RadioButton1.Checked = True Then
-                        Dim bt As Boolean = True
-                        For vsb = 0 To acomp.Count - 1
-                            If acomp(vsb) = True Then
+                        Dim leftOut As Boolean = True
+                        For flag = 0 To fieldMatched.Count - 1
+                            If fieldMatched(flag) = True Then
                                 'This means data in all selected field at least one filed not match so not break not include
-                                bt = False
+                                leftOut = False
                                 Exit For
                             End If
                         Next
-                        If bt = False Then
+                        If leftOut = False Then
                             Dim dr As DataRow
                             dr = C1TrueDBGrid4.NewRow
-                            Dim vv As Integer
-                            For vv = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
-                                dr(vv) = C1TrueDBGrid2.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                            Dim column As Integer
+                            For column = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
+                                dr(column) = C1TrueDBGrid2.Splits(0).DisplayColumns(column).DataColumn.CellText(row)
                             Next
                             C1TrueDBGrid4.Rows.Add(dr)
                         End If
                     End If
                 Next
             End If
-            Dim datablecombine As DataTable
-            datablecombine = New DataTable
+            Dim combinedTable As DataTable
+            combinedTable = New DataTable
 
-            Dim vs3 As DataColumn
-            For vvv = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
-                vs3 = New DataColumn
-                vs3.ColumnName = C1TrueDBGrid2.Splits(0).DisplayColumns(vvv).Name
-                vs3.Caption = vs3.ColumnName
+            Dim combinedColumn As DataColumn
+            For column = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
+                combinedColumn = New DataColumn
+                combinedColumn.ColumnName = C1TrueDBGrid2.Splits(0).DisplayColumns(column).Name
+                combinedColumn.Caption = combinedColumn.ColumnName
 
-                vs3.DataType = C1TrueDBGrid2.Splits(0).DisplayColumns(0).DataColumn.DataType
-                datablecombine.Columns.Add(vs3)
+                combinedColumn.DataType = C1TrueDBGrid2.Splits(0).DisplayColumns(0).DataColumn.DataType
+                combinedTable.Columns.Add(combinedColumn)
             Next
-            Dim drnew As DataRow
-            For vss = 0 To C1TrueDBGrid3.Splits(0).Rows.Count - 1
-                drnew = datablecombine.NewRow
-                For vssw = 0 To C1TrueDBGrid3.Splits(0).DisplayColumns.Count - 1
-                    drnew(vssw) = C1TrueDBGrid3.Splits(0).DisplayColumns(vssw).DataColumn.CellText(vss)
+            Dim firstListRow As DataRow
+            For firstMatch = 0 To C1TrueDBGrid3.Splits(0).Rows.Count - 1
+                firstListRow = combinedTable.NewRow
+                For column = 0 To C1TrueDBGrid3.Splits(0).DisplayColumns.Count - 1
+                    firstListRow(column) = C1TrueDBGrid3.Splits(0).DisplayColumns(column).DataColumn.CellText(firstMatch)
                 Next
-                datablecombine.Rows.Add(drnew)
+                combinedTable.Rows.Add(firstListRow)
             Next
-            For vss1 = 0 To C1TrueDBGrid4.Splits(0).Rows.Count - 1
-                Dim c1twoth As C1.Win.C1TrueDBGrid.C1TrueDBGrid = New C1.Win.C1TrueDBGrid.C1TrueDBGrid
-
-                Dim drnewa As DataRow
-                drnewa = datablecombine.NewRow
+            For otherMatch = 0 To C1TrueDBGrid4.Splits(0).Rows.Count - 1
+                Dim otherListRow As DataRow
+                otherListRow = combinedTable.NewRow
                 Dim notfound As Boolean = True
 
-                For vssa = 0 To C1TrueDBGrid4.Splits(0).DisplayColumns.Count - 1
-                    drnewa(vssa) = C1TrueDBGrid4.Splits(0).DisplayColumns(vssa).DataColumn.CellText(vss1)
+                For column = 0 To C1TrueDBGrid4.Splits(0).DisplayColumns.Count - 1
+                    otherListRow(column) = C1TrueDBGrid4.Splits(0).DisplayColumns(column).DataColumn.CellText(otherMatch)
                 Next
-                For vssaa = 0 To C1TrueDBGrid3.Splits(0).Rows.Count - 1
+                For firstMatch = 0 To C1TrueDBGrid3.Splits(0).Rows.Count - 1
                     notfound = False
-                    For vssah = 0 To C1TrueDBGrid3.Splits(0).DisplayColumns.Count - 1
-                        If (drnewa(vssah) <> C1TrueDBGrid3.Splits(0).DisplayColumns(vssah).DataColumn.CellText(vssaa)) Then
+                    For column = 0 To C1TrueDBGrid3.Splits(0).DisplayColumns.Count - 1
+                        If (otherListRow(column) <> C1TrueDBGrid3.Splits(0).DisplayColumns(column).DataColumn.CellText(firstMatch)) Then
                             notfound = True ' => does not exist return
                             Exit For
                         End If
@@ -432,11 +418,11 @@ Public Class FormExternal
                     End If
                 Next
                 If (notfound = True) Then 'row notfound in dt1
-                    datablecombine.Rows.Add(drnewa)
+                    combinedTable.Rows.Add(otherListRow)
                 End If
             Next
-            C1TrueDBGrid5.DataSource = datablecombine
-            Dim dv As DataView = datablecombine.AsDataView()
+            C1TrueDBGrid5.DataSource = combinedTable
+            Dim dv As DataView = combinedTable.AsDataView()
             ' NSN, SCOUNTRY and COUNTRY must exist as column names of grid 2, since the combined
             ' table copies grid 2's names. DataView throws when a sort names a missing column.
             dv.Sort = " NSN ASC,SCOUNTRY ASC,COUNTRY ASC"
@@ -470,53 +456,51 @@ Public Class FormExternal
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim vs As Integer
-        For vs = 0 To C1TrueDBGrid2.Splits(0).Rows.Count - 1
-        Next
+        Dim row As Integer
         C1TrueDBGrid4.Rows.Clear()
-        Dim acomp(C1MultiSelect1.SelectedItems.Count - 1) As Boolean
+        Dim fieldMatched(C1MultiSelect1.SelectedItems.Count - 1) As Boolean
         If C1MultiSelect1.SelectedItems.Count > 0 Then
-            For vs = 0 To C1TrueDBGrid2.Splits(0).Rows.Count - 1
-                For vs1 = 0 To C1MultiSelect1.SelectedItems.Count - 1
-                    acomp(vs1) = False
-                    If C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs) = C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(vs1).Value.ToString).CellText(vs).ToString Then
-                        acomp(vs1) = True
+            For row = 0 To C1TrueDBGrid2.Splits(0).Rows.Count - 1
+                For field = 0 To C1MultiSelect1.SelectedItems.Count - 1
+                    fieldMatched(field) = False
+                    If C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(field).Value.ToString).CellText(row) = C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(field).Value.ToString).CellText(row) Then
+                        fieldMatched(field) = True
                     End If
                 Next
                 If RadioButton2.Checked = True Then
-                    Dim bt As Boolean = False
-                    For vsb = 0 To acomp.Count - 1
-                        If acomp(vsb) = False Then
+                    Dim leftOut As Boolean = False
+                    For flag = 0 To fieldMatched.Count - 1
+                        If fieldMatched(flag) = False Then
                             'This means data in all selected field not match so break
-                            bt = True
+                            leftOut = True
                             Exit For
                         End If
                     Next
-                    If bt = False Then
+                    If leftOut = False Then
                         Dim dr As DataRow
                         dr = C1TrueDBGrid4.NewRow
-                        Dim vv As Integer
-                        For vv = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
-                            dr(vv) = C1TrueDBGrid2.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                        Dim column As Integer
+                        For column = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
+                            dr(column) = C1TrueDBGrid2.Splits(0).DisplayColumns(column).DataColumn.CellText(row)
                         Next
                         C1TrueDBGrid4.Rows.Add(dr)
                     End If
                 End If
                 If RadioButton1.Checked = True Then
-                    Dim bt As Boolean = True
-                    For vsb = 0 To acomp.Count - 1
-                        If acomp(vsb) = True Then
+                    Dim leftOut As Boolean = True
+                    For flag = 0 To fieldMatched.Count - 1
+                        If fieldMatched(flag) = True Then
                             'This means data in all selected field at least one filed not match so not break not include
-                            bt = False
+                            leftOut = False
                             Exit For
                         End If
                     Next
-                    If bt = False Then
+                    If leftOut = False Then
                         Dim dr As DataRow
                         dr = C1TrueDBGrid4.NewRow
-                        Dim vv As Integer
-                        For vv = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
-                            dr(vv) = C1TrueDBGrid2.Splits(0).DisplayColumns(vv).DataColumn.CellText(vs)
+                        Dim column As Integer
+                        For column = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
+                            dr(column) = C1TrueDBGrid2.Splits(0).DisplayColumns(column).DataColumn.CellText(row)
                         Next
                         C1TrueDBGrid4.Rows.Add(dr)
                     End If
