@@ -17,7 +17,7 @@ Public Class FormExternal
     ''' Loads the two lists into grids 1 and 2 and the third file into grid 6. It then offers the
     ''' shared column names and builds the hidden result grids from the source column layouts.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormExternal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         fsLinkAOP5A = New System.IO.FileStream(Application.StartupPath() & "..\..\..\AOP5A.xml", IO.FileMode.Open)
         ' Clearing before ReadXml keeps rows of an earlier load from mixing with the new ones.
         ' FileMode.Open requires the file to exist already.
@@ -30,16 +30,14 @@ Public Class FormExternal
         dtsetLinkAOP5B.ReadXml(fsLinkAOP5B)
         fsLinkAOP5B.Close()
         C1TrueDBGrid2.DataSource = dtsetLinkAOP5B.Tables(0)
-        Dim vs As Integer
-        Dim vss As Integer
-        Dim vssw As Integer
+        Dim column As Integer
+        Dim otherColumn As Integer
         ' Only names present in both grid 1 and grid 2 are offered as matching fields. Exit For
         ' stops at the first match, so each grid 1 column adds its name at most once.
-        For vs = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
-            vss = C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
-            For vssw = 0 To vss
-                If C1TrueDBGrid1.Splits(0).DisplayColumns(vs).Name = C1TrueDBGrid2.Splits(0).DisplayColumns(vssw).Name Then
-                    C1MultiSelect1.Items.Add(C1TrueDBGrid1.Splits(0).DisplayColumns(vs).Name)
+        For column = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
+            For otherColumn = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
+                If C1TrueDBGrid1.Splits(0).DisplayColumns(column).Name = C1TrueDBGrid2.Splits(0).DisplayColumns(otherColumn).Name Then
+                    C1MultiSelect1.Items.Add(C1TrueDBGrid1.Splits(0).DisplayColumns(column).Name)
                     Exit For
                 End If
             Next
@@ -49,26 +47,23 @@ Public Class FormExternal
         dtsetLinkAOP5C.Clear()
         dtsetLinkAOP5C.ReadXml(fsLinkAOP5C)
         fsLinkAOP5C.Close()
-        Dim dt As DataTable = dtsetLinkAOP5C.Tables(0)
 
-        C1TrueDBGrid6.DataSource = dt
+        C1TrueDBGrid6.DataSource = dtsetLinkAOP5C.Tables(0)
         C1MultiSelect1.TagWrap = True
-        Dim vs1 As Integer
-        Dim vs1s As Integer
 
-        For vs1 = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
+        For column = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
 
 
             ' Each result column takes its name from grid 1 in display order, but all columns
             ' share the data type of grid 1's first display column. Rows are later filled by
             ' position, so this order must match grid 1's display columns.
-            C1TrueDBGrid3.Columns.Add(New C1DataColumn(C1TrueDBGrid1.Splits(0).DisplayColumns(vs1).Name, C1TrueDBGrid1.Splits(0).DisplayColumns(0).DataColumn.DataType))
+            C1TrueDBGrid3.Columns.Add(New C1DataColumn(C1TrueDBGrid1.Splits(0).DisplayColumns(column).Name, C1TrueDBGrid1.Splits(0).DisplayColumns(0).DataColumn.DataType))
         Next
         C1TrueDBGrid3.SetDataBinding()
-        For vs1s = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
+        For otherColumn = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
             ' Grids 4 and 5 get grid 2's layout. Grid 5's source is replaced when Search runs.
-            C1TrueDBGrid5.Columns.Add(New C1DataColumn(C1TrueDBGrid2.Splits(0).DisplayColumns(vs1s).Name, C1TrueDBGrid2.Splits(0).DisplayColumns(0).DataColumn.DataType))
-            C1TrueDBGrid4.Columns.Add(New C1DataColumn(C1TrueDBGrid2.Splits(0).DisplayColumns(vs1s).Name, C1TrueDBGrid2.Splits(0).DisplayColumns(0).DataColumn.DataType))
+            C1TrueDBGrid5.Columns.Add(New C1DataColumn(C1TrueDBGrid2.Splits(0).DisplayColumns(otherColumn).Name, C1TrueDBGrid2.Splits(0).DisplayColumns(0).DataColumn.DataType))
+            C1TrueDBGrid4.Columns.Add(New C1DataColumn(C1TrueDBGrid2.Splits(0).DisplayColumns(otherColumn).Name, C1TrueDBGrid2.Splits(0).DisplayColumns(0).DataColumn.DataType))
         Next
         C1TrueDBGrid4.SetDataBinding()
         C1TrueDBGrid5.SetDataBinding()
@@ -448,9 +443,9 @@ Public Class FormExternal
         dtsetLinkAOP5B.ReadXml(fsLinkAOP5B)
         fsLinkAOP5B.Close()
         C1TrueDBGrid2.DataSource = dtsetLinkAOP5B.Tables(0)
-        Dim vs As Integer
-        For vs = 0 To C1TrueDBGrid1.Columns.Count - 1
-            C1MultiSelect1.Items.Add(C1TrueDBGrid1.Columns(vs).Caption)
+        Dim column As Integer
+        For column = 0 To C1TrueDBGrid1.Columns.Count - 1
+            C1MultiSelect1.Items.Add(C1TrueDBGrid1.Columns(column).Caption)
         Next
         C1MultiSelect1.TagWrap = True
     End Sub
