@@ -519,115 +519,113 @@ Public Class FormExternal
     Private Sub C1TrueDBGrid2_FormatText(ByVal sender As System.Object, ByVal e As C1.Win.C1TrueDBGrid.FormatTextEventArgs) Handles C1TrueDBGrid2.FormatText
 
     End Sub
-    Public yx As String
-    Public iii As Integer
+    Public selectedValues As String
+    Public valueColumn As Integer
     ''' <summary>
     ''' Filters the first list by the values of the chosen column in grid 1's selected rows, and
     ''' shows the result in grid 5.
     ''' </summary>
     Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        yx = ""
+        selectedValues = ""
 
         Dim i As Integer
 
         For Each row In C1TrueDBGrid1.SelectedRows
             If i > 0 Then
-                ' Column iii of grid 1 supplies the values. Each value is wrapped in single quotes,
-                ' with its own quotes doubled, and joined with commas, so A and B'C give
+                ' Column valueColumn of grid 1 supplies the values. Each value is wrapped in single
+                ' quotes, with its own quotes doubled, and joined with commas, so A and B'C give
                 ' 'A','B''C'. i starts at 0, so the first value gets no leading comma.
-                yx += ",'" + (C1TrueDBGrid1.Columns(iii).CellText(row)).Replace("'", "''") + "'"
+                selectedValues += ",'" + (C1TrueDBGrid1.Columns(valueColumn).CellText(row)).Replace("'", "''") + "'"
             Else
-                yx = "'" + (C1TrueDBGrid1.Columns(iii).CellText(row)).Replace("'", "''") + "'"
+                selectedValues = "'" + (C1TrueDBGrid1.Columns(valueColumn).CellText(row)).Replace("'", "''") + "'"
             End If
 
             i += 1
         Next
-        MsgBox(yx)
+        MsgBox(selectedValues)
         ' With no selected rows there is no value to filter by.
-        If yx = "" Then Exit Sub
+        If selectedValues = "" Then Exit Sub
         ' AOP5A is reread from the startup folder into the same DataSet after Clear, so the filter
         ' works on freshly loaded rows.
         fsLinkAOP5A = New System.IO.FileStream(Application.StartupPath() & "\AOP5A.xml", IO.FileMode.Open)
         dtsetLinkAOP5A.Clear()
         dtsetLinkAOP5A.ReadXml(fsLinkAOP5A)
         fsLinkAOP5A.Close()
-        Dim datatablt As DataTable
-        datatablt = dtsetLinkAOP5A.Tables(0)
+        Dim firstList As DataTable
+        firstList = dtsetLinkAOP5A.Tables(0)
 
 
 
-        Dim strText As String
-        strText = yx
         ' Only a comma between a closing and an opening quote parts two values, so a comma
         ' within a value stays in it.
-        Dim strArry() As String = System.Text.RegularExpressions.Regex.Split(strText, "(?<='),(?=')")
-        Dim condress As String = ""
-        Dim condessar As String = ""
-        Dim st As String
+        Dim values() As String = System.Text.RegularExpressions.Regex.Split(selectedValues, "(?<='),(?=')")
+        Dim rowFilter As String = ""
+        Dim columnFilter As String = ""
+        Dim value As String
         ' Every column takes part in the filter. With columns X and Y and values 'A','B', the
         ' result is (X='A' OR X='B') OR (Y='A' OR Y='B'), apart from spaces. A row passes when any
         ' column holds any selected value.
-        For ic = 0 To datatablt.Columns.Count - 1
-            Dim clname As String = datatablt.Columns(ic).ColumnName
-            condessar = ""
-            For Each st In strArry
-                condessar = condessar + " OR " + (clname + "=" + st) & ""
+        For column = 0 To firstList.Columns.Count - 1
+            Dim columnName As String = firstList.Columns(column).ColumnName
+            columnFilter = ""
+            For Each value In values
+                columnFilter = columnFilter + " OR " + (columnName + "=" + value)
             Next
-            condessar = " ( " + Mid(condessar, 4) + ")"
-            condress = (condress & " OR " & condessar)
+            columnFilter = " ( " + Mid(columnFilter, 4) + ")"
+            rowFilter = (rowFilter & " OR " & columnFilter)
         Next
         ' Mid from position 4 drops the leading " OR" (three characters) left by the first append.
-        condress = Mid(condress, 4)
-        Dim dv As New DataView(datatablt)
-        dv.RowFilter = condress
+        rowFilter = Mid(rowFilter, 4)
+        Dim dv As New DataView(firstList)
+        dv.RowFilter = rowFilter
 
         C1TrueDBGrid5.DataSource = dv
 
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
+    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
         ' Positions 0 to 9 become the grid 1 column index used by Button2_Click_1. Any other
-        ' position, including -1 for no selection, leaves iii unchanged. Once Load ComboBox has
-        ' run, the items are grid 1 captions, and the picked caption names the column.
+        ' position, including -1 for no selection, leaves valueColumn unchanged. Once Load
+        ' ComboBox has run, the items are grid 1 captions, and the picked caption names the column.
         If ComboBox2.SelectedIndex = 0 Then
-            iii = 0
+            valueColumn = 0
         ElseIf ComboBox2.SelectedIndex = 1 Then
-            iii = 1
+            valueColumn = 1
         ElseIf ComboBox2.SelectedIndex = 2 Then
-            iii = 2
+            valueColumn = 2
         ElseIf ComboBox2.SelectedIndex = 3 Then
-            iii = 3
+            valueColumn = 3
         ElseIf ComboBox2.SelectedIndex = 4 Then
-            iii = 4
+            valueColumn = 4
         ElseIf ComboBox2.SelectedIndex = 5 Then
-            iii = 5
+            valueColumn = 5
         ElseIf ComboBox2.SelectedIndex = 6 Then
-            iii = 6
+            valueColumn = 6
         ElseIf ComboBox2.SelectedIndex = 7 Then
-            iii = 7
+            valueColumn = 7
         ElseIf ComboBox2.SelectedIndex = 8 Then
-            iii = 8
+            valueColumn = 8
         ElseIf ComboBox2.SelectedIndex = 9 Then
-            iii = 9
+            valueColumn = 9
         End If
         Dim picked As C1DataColumn = C1TrueDBGrid1.Columns(CStr(ComboBox2.SelectedItem))
-        If picked IsNot Nothing Then iii = C1TrueDBGrid1.Columns.IndexOf(picked)
+        If picked IsNot Nothing Then valueColumn = C1TrueDBGrid1.Columns.IndexOf(picked)
     End Sub
 
     Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         ' Main.xml is opened relative to the current working directory. It must have a Fields
         ' element under its root.
-        Dim xmd As XDocument = XDocument.Load("Main.xml")
+        Dim mainXml As XDocument = XDocument.Load("Main.xml")
 
         ' Descendants returns every element below Fields at any depth. Only local names are kept,
         ' so namespaces play no part.
-        Dim cols = (From col In xmd.Root.Element("Fields").Descendants Select col.Name.LocalName).ToList()
+        Dim fieldNames = (From col In mainXml.Root.Element("Fields").Descendants Select col.Name.LocalName).ToList()
 
 
         ' Captions are matched case-sensitively against the field names. Only matching grid 1
         ' columns are offered, in grid 1's order.
         Dim similarColumns = From col As C1DataColumn In C1TrueDBGrid1.Columns
-                             Where cols.Contains(col.Caption)
+                             Where fieldNames.Contains(col.Caption)
 
         Me.ComboBox2.DataSource = (similarColumns.Select(Function(col) col.Caption)).ToList()
 

@@ -74,14 +74,14 @@ Public Class FormExternalTests
         table.Rows(0).Selected = True
         table.Rows(2).Selected = True
         ClickClosingBoxes(Form.Button2)
-        Assert.Equal("'5820-01-111-0001','5820-01-111-0003'", Form.yx)
+        Assert.Equal("'5820-01-111-0001','5820-01-111-0003'", Form.selectedValues)
         Assert.Equal({"5820-01-111-0001", "5820-01-111-0003"}, Texts(Form.C1TrueDBGrid5, "NSN"))
     End Sub
 
     <Fact>
     Public Sub Second_search_takes_the_picked_caption_s_column_and_quotes_any_value()
         ClickClosingBoxes(Form.Button2)
-        Assert.Equal("", Form.yx)
+        Assert.Equal("", Form.selectedValues)
         Assert.Equal(0, Form.C1TrueDBGrid5.Splits(0).Rows.Count)
         ' A Main.xml of a folder of its own offers two fields.
         Dim folder = System.IO.Directory.CreateDirectory(System.IO.Path.Combine(System.IO.Path.GetTempPath(), System.IO.Path.GetRandomFileName())).FullName
@@ -97,7 +97,7 @@ Public Class FormExternalTests
         table.Rows(0).Selected = True
         table.Rows(2).Selected = True
         ClickClosingBoxes(Form.Button2)
-        Assert.Equal("'RADIO SET, HF','O''NEIL HEADSET'", Form.yx)
+        Assert.Equal("'RADIO SET, HF','O''NEIL HEADSET'", Form.selectedValues)
         Assert.Equal({"5820-01-111-0001"}, Texts(Form.C1TrueDBGrid5, "NSN"))
     End Sub
 End Class
