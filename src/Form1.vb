@@ -24,9 +24,9 @@ Public Class Form1
         fsLinkAOP5B.Close()
         C1TrueDBGrid2.DataSource = dtsetLinkAOP5B.Tables(0)
 
-        For xCnt As Integer = 0 To C1TrueDBGrid1.Columns.Count - 1
+        For column As Integer = 0 To C1TrueDBGrid1.Columns.Count - 1
 
-            C1MultiSelect1.Items.Add(C1TrueDBGrid1.Columns(xCnt).Caption)
+            C1MultiSelect1.Items.Add(C1TrueDBGrid1.Columns(column).Caption)
 
         Next
         C1MultiSelect1.TagWrap = True
@@ -37,43 +37,43 @@ Public Class Form1
 
         ' Unhide every row first, so each filter starts from the full grid and not from what the
         ' last filter left visible.
-        For zCnt1 As Integer = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
-            C1TrueDBGrid1.Splits(0).Rows(zCnt1).Visible = True
+        For row As Integer = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
+            C1TrueDBGrid1.Splits(0).Rows(row).Visible = True
         Next
 
         ' With RadioButton1 unchecked, the click only unhides rows.
         If RadioButton1.Checked = True Then
 
 
-            Dim aC(0 To C1MultiSelect1.SelectedItems.Count - 1) As Boolean
+            Dim fieldMatched(0 To C1MultiSelect1.SelectedItems.Count - 1) As Boolean
             If C1MultiSelect1.SelectedItems.Count > 0 Then
 
-                For Count1 As Integer = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
-                    For Count2 As Integer = 0 To C1MultiSelect1.SelectedItems.Count - 1
-                        aC(Count2) = False
-                        For Count3 As Integer = 0 To C1TrueDBGrid2.Splits(0).Rows.Count - 1
+                For row As Integer = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
+                    For field As Integer = 0 To C1MultiSelect1.SelectedItems.Count - 1
+                        fieldMatched(field) = False
+                        For otherRow As Integer = 0 To C1TrueDBGrid2.Splits(0).Rows.Count - 1
                             ' A pick with no value never matches.
-                            If C1MultiSelect1.SelectedItems(Count2).Value IsNot Nothing Then
+                            If C1MultiSelect1.SelectedItems(field).Value IsNot Nothing Then
                                 ' The picked item's text names the column in both grids, so it
                                 ' must exist in each. Values are compared as cell text.
-                                If C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(Count2).Value.ToString()).CellText(Count1) = C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(Count2).Value.ToString()).CellText(Count3).ToString Then
-                                    aC(Count2) = True
+                                If C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(field).Value.ToString()).CellText(row) = C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(field).Value.ToString()).CellText(otherRow) Then
+                                    fieldMatched(field) = True
                                     Exit For
                                 End If
                             End If
                         Next
                     Next
-                    Dim zIncl As Boolean = True
-                    For zCnt As Integer = 0 To aC.Count - 1
-                        If aC(zCnt) = True Then
-                            zIncl = False
+                    Dim hideRow As Boolean = True
+                    For flag As Integer = 0 To fieldMatched.Count - 1
+                        If fieldMatched(flag) = True Then
+                            hideRow = False
                             Exit For
                         End If
                     Next
 
                     ' A row stays visible if any picked column finds its value somewhere in grid 2.
-                    If zIncl = True Then
-                        C1TrueDBGrid1.Splits(0).Rows(Count1).Visible = False
+                    If hideRow = True Then
+                        C1TrueDBGrid1.Splits(0).Rows(row).Visible = False
                     End If
                 Next
             End If
@@ -102,9 +102,9 @@ Public Class Form1
 
         ' The picker offers grid 1's captions again, as when the form opened.
         C1MultiSelect1.Items.Clear()
-        For xCnt As Integer = 0 To C1TrueDBGrid1.Columns.Count - 1
+        For column As Integer = 0 To C1TrueDBGrid1.Columns.Count - 1
 
-            C1MultiSelect1.Items.Add(C1TrueDBGrid1.Columns(xCnt).Caption)
+            C1MultiSelect1.Items.Add(C1TrueDBGrid1.Columns(column).Caption)
 
         Next
         C1MultiSelect1.TagWrap = True
